@@ -1,0 +1,6 @@
+namespace Administracion
+{
+	public class Resource : _Microsoft.Android.Resource.Designer.ResourceConstant
+	{
+	}
+}
