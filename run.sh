@@ -1,0 +1,82 @@
+#!/usr/bin/env bash
+# Órdenes del repositorio: bash run.sh test | admin | app | example
+set -euo pipefail
+cd "$(dirname "$0")"
+RAIZ=$PWD
+TMP=${TMPDIR:-/tmp}/peldaria-run
+mkdir -p "$TMP"
+export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
+SQL_PUERTO=${SQL_PUERTO:-1433}
+SMTP_PUERTO=${SMTP_PUERTO:-2525}
+SMTP_WEB_PUERTO=${SMTP_WEB_PUERTO:-5080}
+API_URL=${API_URL:-http://127.0.0.1:5090}
+export SQL_PUERTO SMTP_PUERTO SMTP_WEB_PUERTO API_URL
+PIDS=()
+
+parar() { for p in "${PIDS[@]:-}"; do [ -n "$p" ] && kill "$p" 2>/dev/null || true; done; PIDS=(); }
+trap parar EXIT
+
+esperar_puerto() { # $1 puerto, $2 nombre
+  for _ in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/"$1") 2>/dev/null && return 0; sleep 0.5; done
+  echo "$2 no abrió el puerto $1" >&2; return 1
+}
+
+# Stand-in de SQL Server (stubs/SqlServer) con los scripts T-SQL del producto; base nueva en cada arranque.
+iniciar_sql() {
+  dotnet build stubs/SqlServer/SqlServer.csproj -c Release -v q -nologo >/dev/null
+  rm -f "$TMP/sql.db"
+  dotnet stubs/SqlServer/bin/Release/net10.0/SqlServer.dll --port "$SQL_PUERTO" --db "$TMP/sql.db" \
+    001_Administracion/src/Peaje_PELDARIA.sql 002_PELDARA/src/DataBase/Log.sql 002_PELDARA/ejemplo/Ejemplo.sql \
+    > "$TMP/sql.log" 2>&1 &
+  PIDS+=($!); esperar_puerto "$SQL_PUERTO" "SQL Server stand-in"
+}
+
+# Servidor SMTP: la herramienta dotnet Rnwood.Smtp4dev, en .tools/
+iniciar_smtp() {
+  [ -x .tools/smtp4dev ] || dotnet tool install Rnwood.Smtp4dev --version 3.15.0 --tool-path .tools >/dev/null
+  .tools/smtp4dev --smtpport="$SMTP_PUERTO" --urls="http://127.0.0.1:$SMTP_WEB_PUERTO" --tlsmode=None \
+    --db="" --hostname=127.0.0.1 --bindaddress=127.0.0.1 > "$TMP/smtp.log" 2>&1 &
+  PIDS+=($!); esperar_puerto "$SMTP_PUERTO" "smtp4dev"; esperar_puerto "$SMTP_WEB_PUERTO" "smtp4dev (web)"
+}
+
+# Stand-in de la API de la app (stubs/Api)
+iniciar_api() {
+  dotnet build stubs/Api/Api.csproj -c Release -v q -nologo >/dev/null
+  dotnet stubs/Api/bin/Release/net10.0/Api.dll --urls "$API_URL" > "$TMP/api.log" 2>&1 &
+  PIDS+=($!); esperar_puerto "${API_URL##*:}" "API stand-in"
+}
+
+compilar_vb() {
+  dotnet build 001_Administracion/src/App.vbproj -v q -nologo
+}
+
+probar() {
+  dotnet build tests/Csharp/Tests.csproj -v q -nologo
+  iniciar_sql; iniciar_smtp; iniciar_api
+  local rc=0
+  dotnet test tests/Csharp/Tests.csproj --no-build -v q --logger "console;verbosity=normal" || rc=1
+  parar
+  if [ -f tests/Vb/PruebasVb.vbproj ]; then
+    dotnet build tests/Vb/PruebasVb.vbproj -v q -nologo
+    iniciar_sql
+    ( cd tests/Vb/bin/Debug && MONO_IOMAP=all xvfb-run -a mono "$RAIZ/.tools/xunit.runner.console/tools/net472/xunit.console.exe" PruebasVb.dll ) || rc=1
+    parar
+  fi
+  return $rc
+}
+
+case "${1:-}" in
+  test) probar ;;
+  admin)
+    compilar_vb; iniciar_sql
+    cd 001_Administracion/src/bin/Debug
+    if [ -n "${DISPLAY:-}" ]; then MONO_IOMAP=all mono Administracion.exe; else MONO_IOMAP=all xvfb-run -a mono Administracion.exe; fi ;;
+  app)
+    iniciar_smtp; iniciar_api
+    dotnet build stubs/MauiHost/MauiHost.csproj -v q -nologo
+    dotnet stubs/MauiHost/bin/Debug/net10.0/MauiHost.dll ;;
+  example)
+    iniciar_sql; iniciar_smtp
+    dotnet run --project 002_PELDARA/ejemplo/Ejemplo.csproj -- "Server=127.0.0.1,$SQL_PUERTO;Database=Peaje_PELDARIA;User Id=sa;Password=sa;Encrypt=False" ;;
+  *) echo "uso: bash run.sh test|admin|app|example" >&2; exit 2 ;;
+esac
