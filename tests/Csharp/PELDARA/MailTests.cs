@@ -1,0 +1,54 @@
+using System.Net;
+using System.Net.Http.Json;
+using System.Net.Sockets;
+using System.Text.Json;
+using PELDARA.Seguridad;
+using PELDARA.Utilidades;
+using Xunit;
+
+namespace Tests.PELDARA;
+
+// Contra el servidor SMTP de run.sh (smtp4dev: SMTP_PUERTO, y su API REST en SMTP_WEB_PUERTO).
+public class MailTests
+{
+    private static int Puerto(string variable, int defecto) =>
+        int.TryParse(Environment.GetEnvironmentVariable(variable), out var p) ? p : defecto;
+
+    // MailConfig recibe usuario y clave encriptados, como los guarda quien lo usa.
+    private static MailConfig Config(int puerto) => new("127.0.0.1",
+        Encriptacion.Encrypt("ventas@peldara.test"), Encriptacion.Encrypt("clave-smtp"), "Ventas PELDARA", puerto);
+
+    [Theory]
+    [InlineData(TipoMail.TEXTO, "plaintext", "Hola Ana,\nsu pedido está listo.")]
+    [InlineData(TipoMail.HTML, "html", "<p>Hola <b>Ana</b>, su pedido está listo.</p>")]
+    public async Task EnviarTextoEntregaAsuntoYCuerpo(TipoMail tipo, string parte, string cuerpo)
+    {
+        var asunto = $"Pedido {Guid.NewGuid():N} ñ";
+
+        Mail.EnviarTexto(Config(Puerto("SMTP_PUERTO", 2525)), new MailDestino("Ana Paz", "ana@cliente.test"),
+            new MailDatos { Asunto = asunto, Cuerpo = cuerpo, Tipo = tipo });
+
+        using var http = new HttpClient { BaseAddress = new Uri($"http://127.0.0.1:{Puerto("SMTP_WEB_PUERTO", 5080)}/") };
+        var lista = await http.GetFromJsonAsync<JsonElement>("api/messages?pageSize=1000");
+        var mensaje = Assert.Single(lista.GetProperty("results").EnumerateArray(),
+            m => m.GetProperty("subject").GetString() == asunto);
+        Assert.Equal("ventas@peldara.test", mensaje.GetProperty("from").GetString());
+        Assert.Equal("ana@cliente.test", mensaje.GetProperty("to")[0].GetString());
+        var id = mensaje.GetProperty("id").GetString();
+        Assert.Equal(cuerpo, (await http.GetStringAsync($"api/messages/{id}/{parte}")).ReplaceLineEndings("\n").TrimEnd());
+    }
+
+    [Fact]
+    public void ConexionRechazadaDaElErrorDeConexion()
+    {
+        var libre = new TcpListener(IPAddress.Loopback, 0);
+        libre.Start();
+        var puerto = ((IPEndPoint)libre.LocalEndpoint).Port;
+        libre.Stop();
+
+        var error = Assert.Throws<Exception>(() => Mail.EnviarTexto(Config(puerto),
+            new MailDestino("Ana Paz", "ana@cliente.test"), new MailDatos { Asunto = "x", Cuerpo = "y" }));
+
+        Assert.StartsWith("Error en envio de mail: Error conectando al servidor SMTP: ", error.Message);
+    }
+}
