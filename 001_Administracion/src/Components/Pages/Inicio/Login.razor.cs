@@ -1,0 +1,37 @@
+using Administracion.Services;
+using Microsoft.AspNetCore.Components;
+using MudBlazor;
+
+namespace Administracion.Components.Pages.Inicio;
+
+/// <summary>
+/// Entrada de la app (/ y /login en escritorio, /mobile-login en Android). Retoma la sesión
+/// recordada; si no hay, pide el ingreso con el diálogo Login. Con sesión, / es el inicio.
+/// </summary>
+public partial class Login : ComponentBase
+{
+    [Inject] private IDialogService DialogService { get; set; } = default!;
+    [Inject] private NavigationManager Navigation { get; set; } = default!;
+    [Inject] private LoginState LoginState { get; set; } = default!;
+    [Inject] private LoginPreferencesService LoginPreferences { get; set; } = default!;
+
+    protected override async Task OnAfterRenderAsync(bool firstRender)
+    {
+        // Después del primer render, cuando el proveedor de diálogos de BlankLayout ya existe.
+        if (!firstRender) return;
+
+        if (LoginState.CurrentUser is null && LoginPreferences.ObtenerSesion() is { } recordada)
+            LoginState.Login(recordada);
+
+        if (LoginState.CurrentUser is null)
+        {
+            var opciones = new DialogOptions { BackdropClick = false, CloseOnEscapeKey = false, MaxWidth = MaxWidth.Small, FullWidth = true };
+            var d = await DialogService.ShowAsync<Administracion.Components.Utilidades.Login>("Iniciar Sesión", opciones);
+            await d.Result;
+        }
+
+        // Un usuario que debe cambiar la clave también entra: MainLayout le pide el cambio.
+        if (LoginState.CurrentUser is not null)
+            Navigation.NavigateTo("/Home", false, true);
+    }
+}
