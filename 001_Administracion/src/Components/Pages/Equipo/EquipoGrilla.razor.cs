@@ -53,6 +53,9 @@ public partial class EquipoGrilla : ComponentBase
         if (res is null || res.Canceled || res.Data is not EquipoDto editado)
             return;
 
+        // Los seguimientos van aparte, una sola vez, cuando el integrante ya tiene Id.
+        var iniciales = editado.SeguimientosIniciales;
+        editado.SeguimientosIniciales = [];
         var r = await ApiService.GrabarMiembroEquipoAsync(LoginState.CurrentUser!.UserAcc, editado);
         if (!r.Correcto)
         {
@@ -62,7 +65,7 @@ public partial class EquipoGrilla : ComponentBase
 
         if (editado.Id == 0 && r.Objeto is not null)
         {
-            foreach (var s in editado.SeguimientosIniciales)
+            foreach (var s in iniciales)
             {
                 s.IdEquipo = r.Objeto.Id;
                 var rs = await ApiService.AgregarSeguimientoEquipoAsync(LoginState.CurrentUser!.UserAcc, s);
