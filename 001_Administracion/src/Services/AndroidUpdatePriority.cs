@@ -10,6 +10,7 @@ namespace Administracion.Services
     {
         Optional,
         Recommended,
-        Required
+        Required,
+        Critical
     }
 }

@@ -14,8 +14,9 @@ namespace Modelos.Utilidades
     public enum TipoPagoDto
     {
         /// <summary>
-        /// Starts at 1, so an unset TipoPagoDto (0) matches no named member.
+        /// NoDefinido is 0, the enum default, so an unset TipoPagoDto reads as not yet chosen.
         /// </summary>
+        NoDefinido = 0,
         Efectivo = 1,
         Transferencia = 2,
         Tarjeta = 3

@@ -240,6 +240,35 @@ namespace Administracion.Components.Pages.Compras {
             builder.AddMarkupContent(321, EstiloPestanas);
         }
 
+        /// <summary>
+        /// Cancelar goes through CancelarEdicion; the second button is Guardar while Editable and
+        /// Editar (ActivarEdicion) otherwise.
+        /// </summary>
+        private void RenderDialogActions(RenderTreeBuilder builder) {
+            builder.OpenComponent<MudButton>(297);
+            builder.AddComponentParameter(298, "Color", MudBlazor.Color.Primary);
+            builder.AddComponentParameter(299, "Variant", Variant.Text);
+            builder.AddComponentParameter(300, "OnClick", EventCallback.Factory.Create<MouseEventArgs>(this, CancelarEdicion));
+            builder.AddAttribute(301, "ChildContent", (RenderFragment)(b => b.AddContent(302, "Cancelar")));
+            builder.CloseComponent();
+            if (Editable) {
+                builder.OpenComponent<MudButton>(303);
+                builder.AddComponentParameter(304, "Color", MudBlazor.Color.Primary);
+                builder.AddComponentParameter(305, "Variant", Variant.Filled);
+                builder.AddComponentParameter(306, "OnClick", EventCallback.Factory.Create<MouseEventArgs>(this, Guardar));
+                builder.AddAttribute(307, "ChildContent", (RenderFragment)(b => b.AddContent(308, "Guardar")));
+                builder.CloseComponent();
+            }
+            else {
+                builder.OpenComponent<MudButton>(309);
+                builder.AddComponentParameter(310, "Color", MudBlazor.Color.Primary);
+                builder.AddComponentParameter(311, "Variant", Variant.Filled);
+                builder.AddComponentParameter(312, "OnClick", EventCallback.Factory.Create<MouseEventArgs>(this, ActivarEdicion));
+                builder.AddAttribute(313, "ChildContent", (RenderFragment)(b => b.AddContent(314, "Editar")));
+                builder.CloseComponent();
+            }
+        }
+
         private void RenderTitulo(RenderTreeBuilder builder) {
             builder.OpenComponent<MudPaper>(5);
             builder.AddComponentParameter(6, "Class", "mud-typography mud-typography-h6");

@@ -47,10 +47,10 @@ namespace Administracion.Components.Pages.Utilidades
         {
             return mensaje.Tipo switch
             {
-                TipoMensajeSistema.Info => "msg-info",
-                TipoMensajeSistema.Aviso => "msg-warning",
-                TipoMensajeSistema.Alerta => "msg-warning",
-                TipoMensajeSistema.Critico => "msg-error",
+                TipoMensajeSistema.Informativo => "msg-info",
+                TipoMensajeSistema.Advertencia => "msg-warning",
+                TipoMensajeSistema.Mantenimiento => "msg-warning",
+                TipoMensajeSistema.Bloqueante => "msg-error",
                 _ => "msg-info"
             };
         }
