@@ -5,14 +5,14 @@ Public Class frmTecladoCarril
     Dim _esBotonDelete As Boolean
     Dim _tipoAcceso As String
 
-    Dim _frm As frmCarril
+    Dim _frm As Object
     Private _esMayuscula As Boolean
 
     ''' <summary>
     ''' frm must not be Nothing. Keystrokes write into its text box, and the exit key uses it
     ''' outside any Try.
     ''' </summary>
-    Sub New(frm As frmCarril)
+    Sub New(frm As Form)
         InitializeComponent()
         _frm = frm
         ' This starts as True because the designer captions are uppercase. If it falls out of

@@ -4,7 +4,7 @@ Imports Negocio.NConfiguracion
 Namespace Administracion
 Public Class frmXML
     Dim _dat As DataTable = New DataTable("tbl")
-    Dim _ruta As String = "C:\Peaje_PELDARIA\Negocio\bin\Debug\Configuracion.xml"
+    Dim _ruta As String = My.Settings.RutaConfiguracion
 
     Private Sub frmXML_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim iError As String = ""

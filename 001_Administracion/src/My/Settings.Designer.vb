@@ -42,6 +42,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\Peaje_PELDARIA\Negocio\bin\Debug\Configuracion.xml")>  _
+        Public ReadOnly Property RutaConfiguracion() As String
+            Get
+                Return CType(Me("RutaConfiguracion"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
