@@ -90,6 +90,11 @@ Public Module Base
         Return textos
     End Function
 
+    ''' <summary>Un control del formulario por su nombre (para los que el diseñador declaró Private).</summary>
+    Public Function Hijo(padre As Control, nombre As String) As Control
+        Return padre.Controls.Find(nombre, True).Single()
+    End Function
+
     ''' <summary>El formulario abierto de ese tipo, o Nothing.</summary>
     Public Function Abierto(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
@@ -103,9 +108,15 @@ Public Module Base
         Return fuente.Tables(0)
     End Function
 
-    Public Sub Ejecutar(sentencia As String)
+    Public Sub Escribir(sentencia As String)
         Dim falla As Exception = New ConexionDatos(True, 0).Actualizar(sentencia)
         Assert.True(falla Is Nothing, If(falla Is Nothing, "", falla.Message))
+    End Sub
+
+    ''' <summary>Caseta 1 activa con su carril 1 activo (lo que las pantallas leen como "caseta activa").</summary>
+    Public Sub CasetaActiva()
+        Escribir("delete from Caseta; insert into Caseta (CasetaID, Descripcion, EsActivo) values (1, 'PELDARIA', 1);" &
+                 "delete from Carril; insert into Carril (CarrilID, Cuerpo, CasetaID, Caseta, TipoTXT, Plaza, Activo) values (1, 'A', 1, 'PELDARIA', 'PELDARIA', 'PELDARIA', 1);")
     End Sub
 
     ''' <summary>DataSet como el que arma el login: el renglón del usuario.</summary>
