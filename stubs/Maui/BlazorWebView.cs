@@ -19,6 +19,7 @@ using Microsoft.AspNetCore.Hosting.Server.Features;
 using Microsoft.AspNetCore.Http;
 using Microsoft.Extensions.DependencyInjection;
 using Microsoft.Extensions.FileProviders;
+using Microsoft.Extensions.Hosting;
 using Microsoft.Extensions.Logging;
 using Microsoft.Maui.Controls;
 
@@ -168,6 +169,12 @@ namespace Microsoft.AspNetCore.Components.WebView.Maui
         }
     }
 
+    internal sealed class SinCicloDeVida : IHostLifetime
+    {
+        public Task WaitForStartAsync(CancellationToken cancellationToken) => Task.CompletedTask;
+        public Task StopAsync(CancellationToken cancellationToken) => Task.CompletedTask;
+    }
+
     /// <summary>The loopback server; it serves whichever BlazorWebView is current.</summary>
     internal static class ServidorWebView
     {
@@ -193,7 +200,7 @@ namespace Microsoft.AspNetCore.Components.WebView.Maui
   };
   window.external = {
     sendMessage: function (m) { if (ws.readyState === 1) ws.send(m); else pendientes.push(m); },
-    receiveMessage: function (f) { recibir.push(window.__blazorRecibir = f); }
+    receiveMessage: function (f) { recibir.push(f); }
   };
   window.addEventListener('click', function (e) {
     var a = e.target && e.target.closest ? e.target.closest('a[href]') : null;
@@ -214,6 +221,8 @@ namespace Microsoft.AspNetCore.Components.WebView.Maui
             {
                 var builder = WebApplication.CreateSlimBuilder();
                 builder.Logging.ClearProviders();
+                // A view does not own the process: Ctrl+C and SIGTERM keep their usual effect.
+                builder.Services.AddSingleton<IHostLifetime, SinCicloDeVida>();
                 builder.WebHost.UseUrls(url);
                 _app = builder.Build();
                 _app.UseWebSockets();
