@@ -90,6 +90,13 @@ Public Module Base
         Return textos
     End Function
 
+    ''' <summary>Clic en una celda de la cuadrícula: la hace actual y dispara CellClick y Click.</summary>
+    Public Sub CeldaClic(grid As DataGridView, fila As Integer, Optional columna As Integer = 0)
+        grid.CurrentCell = grid.Rows(fila).Cells(columna)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(columna, fila)})
+        Clic(grid)
+    End Sub
+
     ''' <summary>Un control del formulario por su nombre (para los que el diseñador declaró Private).</summary>
     Public Function Hijo(padre As Control, nombre As String) As Control
         Return padre.Controls.Find(nombre, True).Single()
