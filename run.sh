@@ -73,7 +73,8 @@ case "${1:-}" in
     if [ -n "${DISPLAY:-}" ]; then MONO_IOMAP=all mono Administracion.exe; else MONO_IOMAP=all xvfb-run -a mono Administracion.exe; fi ;;
   app)
     iniciar_smtp; iniciar_api
-    dotnet build stubs/MauiHost/MauiHost.csproj -v q -nologo
+    dotnet build stubs/MauiHost/MauiHost.csproj -v q -nologo >/dev/null
+    echo "Abrí en un navegador la URL que sigue (usuario demo, clave Demo_2026). Ctrl+C para salir."
     dotnet stubs/MauiHost/bin/Debug/net10.0/MauiHost.dll ;;
   example)
     iniciar_sql; iniciar_smtp
