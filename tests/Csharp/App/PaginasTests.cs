@@ -99,11 +99,13 @@ public class PaginasTests : BunitContext, IAsyncLifetime
     {
         await IngresarConLicencia();
         var proveedor = Proveedores();
-        var grilla = Render<ClientesGrilla>();
         var nombre = Unico("Ana");
+        // "Nuevo" de la barra de Android: la grilla abre el alta y quita el parámetro.
+        Navegacion.NavigateTo("/ClientesGrilla?nuevo=true");
+        var grilla = Render<ClientesGrilla>();
 
-        await Boton(grilla, "Nuevo cliente");
         proveedor.WaitForAssertion(() => Assert.Contains("Perfil del cliente", proveedor.Markup), Espera);
+        Assert.EndsWith("/ClientesGrilla", Navegacion.Uri);
         await Escribir(proveedor, "Nombres *", nombre);
         await Escribir(proveedor, "Apellidos *", "Paz");
         await Escribir(proveedor, "Teléfono *", "11 5555 1234");
@@ -467,5 +469,36 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Assert.True(File.Exists(apk));
         Assert.Equal("application/vnd.android.package-archive", intentos[^1].Type);
         Assert.EndsWith("Torrevo-1.1.30.apk", intentos[^1].Data!.ToString());
+    }
+
+    [Fact]
+    public async Task EnAndroidElMenuDeLaFilaAbreLasComprasDelClienteYSeGrabanSusCambios()
+    {
+        Dispositivo.Instalar(plataforma: "Android");
+        var userAcc = await IngresarConLicencia();
+        var nombre = Unico("Hugo");
+        var idCliente = (await Api.GrabarClienteAsync(userAcc, new ClienteDto { Nombres = nombre, Apellidos = "Vera", Telefono = "1155556666" })).Objeto!.Id;
+        await Api.GrabarCompraAsync(userAcc, new CompraDto
+        {
+            IdCliente = idCliente, Fecha = DateTime.Today, TipoPago = TipoPagoDto.Transferencia, Monto = 800,
+            Productos = [new ProductoDto { Id = 1, NombreProducto = "Budín", Cantidad = 3 }]
+        });
+        var proveedor = Proveedores();
+        var grilla = Render<ClientesGrilla>();
+        grilla.WaitForAssertion(() => Assert.Contains(nombre, grilla.Markup), Espera);
+
+        await grilla.InvokeAsync(() => grilla.FindAll("tr").Single(f => f.TextContent.Contains(nombre)).QuerySelector("button[title='Acciones']")!.Click());
+        proveedor.WaitForAssertion(() => Assert.Contains("WhatsApp", proveedor.Markup), Espera);
+        await Boton(proveedor, "Compras");
+        grilla.WaitForAssertion(() => Assert.Contains("3 × Budín", grilla.Find(".compras-cliente").TextContent), Espera);
+
+        await Boton(grilla, "Ver compra");
+        proveedor.WaitForAssertion(() => Assert.Contains("Editar Compra", proveedor.Markup), Espera);
+        await Boton(proveedor, "Editar");
+        await proveedor.InvokeAsync(() => proveedor.FindAll("label").First(l => l.TextContent.Trim() == "Pago").QuerySelector("input")!.Change(true));
+        await Boton(proveedor, "Guardar");
+
+        grilla.WaitForAssertion(() => Assert.Equal("Sí", grilla.FindAll(".compras-cliente tbody td")[4].TextContent), Espera);
+        Assert.True(Assert.Single((await Api.ObtenerComprasAsync(userAcc, idCliente)).Objeto!).Pagado);
     }
 }
