@@ -73,7 +73,7 @@ namespace Administracion.Components.Pages.TipoProductos
                 contenido.AddComponentParameter(12, "RequiredError", "El nombre es obligatorio");
                 contenido.AddComponentParameter(13, "Variant", Variant.Outlined);
                 contenido.AddComponentParameter(14, "Class", "mb-2");
-                contenido.AddAttribute(15, "autofocus", "true");
+                contenido.AddAttribute(15, "autofocus", true);
                 contenido.AddComponentParameter(16, "Value", TipoProductoModal.Nombre);
                 // Binding writes the name directly onto the parameter object on every change.
                 contenido.AddComponentParameter(17, "ValueChanged", EventCallback.Factory.Create<string>(this, valor => TipoProductoModal.Nombre = valor));
