@@ -6,7 +6,7 @@ CREATE TABLE EjemploNota (
     Codigo  UNIQUEIDENTIFIER NOT NULL,
     Titulo  NVARCHAR(100) NOT NULL,
     Importe DECIMAL(10,2) NULL,
-    Fecha   DATETIME NOT NULL DEFAULT GETDATE()
+    Fecha   DATETIME NOT NULL
 )
 GO
 
@@ -16,7 +16,7 @@ CREATE PROCEDURE EjemploNota_Insertar
     @Titulo  NVARCHAR(100),
     @Importe DECIMAL(10,2) = NULL
 AS
-    INSERT INTO EjemploNota (Codigo, Titulo, Importe) VALUES (@Codigo, @Titulo, @Importe)
+    INSERT INTO EjemploNota (Codigo, Titulo, Importe, Fecha) VALUES (@Codigo, @Titulo, @Importe, GETDATE())
 GO
 
 -- Conexion.DataSet / DataTable: las notas de un código

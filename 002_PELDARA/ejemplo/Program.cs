@@ -20,7 +20,7 @@ filas += db.Execute("EjemploNota_Insertar", new() { { "Codigo", codigo }, { "Tit
 Console.WriteLine($"Execute EjemploNota_Insertar x2: {filas} filas");
 
 // ExecuteSql: SQL directo
-Console.WriteLine($"ExecuteSql UPDATE: {db.ExecuteSql("UPDATE EjemploNota SET Titulo = Titulo + ' (revisada)' WHERE Importe IS NULL")} filas");
+Console.WriteLine($"ExecuteSql UPDATE: {db.ExecuteSql("UPDATE EjemploNota SET Titulo = Titulo + ' (revisada)' WHERE IdNota = (SELECT MAX(IdNota) FROM EjemploNota)")} filas");
 
 // Scalar
 Console.WriteLine($"Scalar EjemploNota_Contar: {db.Scalar<int>("EjemploNota_Contar", new() { { "Codigo", codigo } })}");
@@ -39,7 +39,7 @@ Console.WriteLine($"DataSet EjemploNota_Resumen: {ds.Tables.Count} tablas; Obten
 // Logger: escribe con Log_Insertar y nunca lanza
 Logger.Info("Ejemplo", $"Notas cargadas para {codigo}", idUsuario: 1);
 try { throw new InvalidOperationException("Error de prueba del ejemplo"); }
-catch (Exception ex) { Logger.Error("Ejemplo", ex.Message, ex.StackTrace ?? "") ; }
+catch (Exception ex) { Logger.Error("Ejemplo", ex.Message, ex.StackTrace ?? ""); }
 Console.WriteLine("Logger.Info y Logger.Error; LogSistema tiene:");
 Imprimir(db.DataTable("EjemploLog_Listar", new() { { "Evento", "Ejemplo" } }));
 

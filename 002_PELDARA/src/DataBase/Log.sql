@@ -9,7 +9,7 @@ CREATE TABLE LogSistema (
     Evento     NVARCHAR(200) NOT NULL,
     Texto      NVARCHAR(MAX) NULL,
     StackTrace NVARCHAR(MAX) NULL,
-    Fecha      DATETIME NOT NULL DEFAULT GETDATE()
+    Fecha      DATETIME NOT NULL
 )
 GO
 
