@@ -29,9 +29,11 @@ public class MailTests
             new MailDatos { Asunto = asunto, Cuerpo = cuerpo, Tipo = tipo });
 
         using var http = new HttpClient { BaseAddress = new Uri($"http://127.0.0.1:{Puerto("SMTP_WEB_PUERTO", 5080)}/") };
-        var lista = await http.GetFromJsonAsync<JsonElement>("api/messages?pageSize=1000");
-        var mensaje = Assert.Single(lista.GetProperty("results").EnumerateArray(),
-            m => m.GetProperty("subject").GetString() == asunto);
+        JsonElement[] hallados = [];
+        for (int i = 0; i < 20 && hallados.Length == 0; i++, await Task.Delay(250)) // smtp4dev lo guarda al recibirlo
+            hallados = (await http.GetFromJsonAsync<JsonElement>("api/messages?pageSize=1000")).GetProperty("results")
+                .EnumerateArray().Where(m => m.GetProperty("subject").GetString() == asunto).ToArray();
+        var mensaje = Assert.Single(hallados);
         Assert.Equal("ventas@peldara.test", mensaje.GetProperty("from").GetString());
         Assert.Equal("ana@cliente.test", mensaje.GetProperty("to")[0].GetString());
         var id = mensaje.GetProperty("id").GetString();
