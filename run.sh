@@ -35,7 +35,7 @@ iniciar_sql() {
 iniciar_smtp() {
   [ -x .tools/smtp4dev ] || dotnet tool install Rnwood.Smtp4dev --version 3.15.0 --tool-path .tools >/dev/null
   .tools/smtp4dev --smtpport="$SMTP_PUERTO" --urls="http://127.0.0.1:$SMTP_WEB_PUERTO" --tlsmode=None \
-    --db="" --hostname=127.0.0.1 --bindaddress=127.0.0.1 > "$TMP/smtp.log" 2>&1 &
+    --db="" --hostname=127.0.0.1 --bindaddress=127.0.0.1 --imapport= --pop3port= --nousersettings > "$TMP/smtp.log" 2>&1 &
   PIDS+=($!); esperar_puerto "$SMTP_PUERTO" "smtp4dev"; esperar_puerto "$SMTP_WEB_PUERTO" "smtp4dev (web)"
 }
 
