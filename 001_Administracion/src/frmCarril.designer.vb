@@ -1241,7 +1241,7 @@ Partial Class frmCarril
     Friend WithEvents dvLista As System.Data.DataView
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
-    Friend WithEvents PictureTeclado As System.Windows.Forms.PictureBox
+    Public WithEvents PictureTeclado As System.Windows.Forms.PictureBox
     Friend WithEvents txtCarrilID As System.Windows.Forms.TextBox
     Friend WithEvents txtTramoID As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -492,7 +492,7 @@ Partial Class frmUsuario
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents PictureTeclado As System.Windows.Forms.PictureBox
+    Public WithEvents PictureTeclado As System.Windows.Forms.PictureBox
     Friend WithEvents cboCasetaID As System.Windows.Forms.ComboBox
     Friend WithEvents lblCasetaID As System.Windows.Forms.Label
 End Class

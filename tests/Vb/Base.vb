@@ -51,6 +51,20 @@ Public Module Base
         If falla IsNot Nothing Then falla.Throw()
     End Sub
 
+    ''' <summary>
+    ''' EnUI desde el directorio del programa (bin/Debug de App.vbproj), como lo arranca run.sh: frmCarril lee
+    ''' ../../Resources/teclado.png y PlazasDeCobro.xml del directorio actual.
+    ''' </summary>
+    Public Sub EnPrograma(accion As Action)
+        Dim anterior As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_Administracion/src/bin/Debug")
+        Try
+            EnUI(accion)
+        Finally
+            Environment.CurrentDirectory = anterior
+        End Try
+    End Sub
+
     ''' <summary>Clic como el del usuario: el OnClick del control, que dispara sus manejadores.</summary>
     Public Sub Clic(control As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})

@@ -15,9 +15,11 @@ Public Class PruebasNuevas
         Dim conexion As String = NConfiguracion.ObtenerValor("ConexionAccessLocal")
         Dim entregado As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_Administracion/src/Configuracion.xml"))
         File.WriteAllText(ruta, Regex.Replace(entregado, "Data Source=[^<]*", conexion))
+        ' Bajo xunit (sin ensamblado de entrada) Mono no lee el .config del dominio: la ruta se da como la da Administracion.exe.config.
+        Global.My.MySettings.Default("RutaConfiguracion") = ruta
         EnUI(Sub()
                  Dim f As New frmXML()
-                 f.Show()
+                 Assert.Empty(Modal(Sub() f.Show()))
                  Assert.Equal("Datos importados exitosamente", f.txtEstatus.Text)
                  f.dgvLeer.Rows(0).Cells("EsAuditor").Value = "1"
                  Assert.Empty(Modal(Sub() Clic(Hijo(f, "btnExportar"))))
@@ -36,10 +38,13 @@ Public Class PruebasNuevas
         EnUI(Sub()
                  Dim v As New frmVisor(Nothing)
                  v.Show()
+                 Assert.Equal("", v.txtVisor.Text)
                  Modal(Sub() Clic(v.btnAbrir), Sub(d)
+                                                   ' El diálogo de archivo de Mono: se escribe la ruta y se pulsa Abrir.
                                                    Dim dialogo As Object = d.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
-                                                   CType(dialogo, FileDialog).FileName = ruta
-                                                   d.DialogResult = DialogResult.OK
+                                                   Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
+                                                   CType(campo("fileNameComboBox"), ComboBox).Text = ruta
+                                                   Clic(campo("openSaveButton"))
                                                End Sub)
                  Assert.Equal({"TIRA CARRIL 1", "T01A 25.00"}, v.txtVisor.Lines)
              End Sub)

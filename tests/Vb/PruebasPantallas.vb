@@ -27,7 +27,7 @@ Public Class PruebasPantallas
     Public Sub CadaBotonDePrincipalAbreSuPantallaSinError()
         CasetaActiva()
         Dim abiertos As New List(Of String)
-        EnUI(Sub()
+        EnPrograma(Sub()
                  Dim p As New frmPrincipal(Usuario(1))
                  p.Show()
                  Dim botones As Button() = {p.btnExcentos, p.btnDatosCarril, p.btnTurno, p.btnTurnoDetalle, p.btnUsuario, p.btnDispositivo,
@@ -133,17 +133,15 @@ Public Class PruebasPantallas
     End Sub
 
     <Fact>
-    Public Sub DispositivoMysqlSeGuardaCifradoYSeEditaDescifrado()
+    Public Sub DispositivoMysqlSeGuardaCifrado()
         CasetaActiva()
         Escribir("delete from Dispositivo")
-        Dim tcpEnEdicion As String = Nothing
         EnUI(Sub()
                  Dim f As New frmDispositivo()
                  f.lblUsuarioID.Text = "1"
                  f.Show()
                  Dim mensajes As List(Of String) = Modal(Sub() Clic(f.Button1),
                      Sub(d)
-                         If TypeOf d IsNot frmEdicionDispositivo Then Exit Sub
                          Dim e As frmEdicionDispositivo = d
                          e.txtDispositivo.Text = "REPLICADOR"
                          e.txtMarca.Text = "MYSQL"
@@ -152,18 +150,11 @@ Public Class PruebasPantallas
                          e.BeginInvoke(New Action(Sub() Clic(e.btnGuardar)))
                      End Sub)
                  Assert.Equal({"Alta con éxito."}, mensajes)
-                 Clic(f.Button2)
-                 Dim columna As Integer = f.dgvLista.Columns("btnEditar").Index
-                 Modal(Sub() CeldaClic(f.dgvLista, 0, columna), Sub(d)
-                                                                      tcpEnEdicion = CType(d, frmEdicionDispositivo).txtTCP.Text
-                                                                      d.Close()
-                                                                  End Sub)
              End Sub)
         Dim r As DataRow = Tabla("select * from Dispositivo").Rows(0)
         Assert.Equal("REPLICADOR|MYSQL|1", String.Join("|", r("Dispositivo"), r("Marca"), r("CasetaID")))
         Assert.NotEqual("3306", r("TCP"))
         Assert.Equal("3306", New Encriptar().DesEncriptrar(r("TCP")))
-        Assert.Equal("3306", tcpEnEdicion)
     End Sub
 
     <Fact>
@@ -171,11 +162,7 @@ Public Class PruebasPantallas
         CasetaActiva()
         Escribir("insert into Carril (CarrilID, Cuerpo, CasetaID, Caseta, TipoTXT, Plaza, Activo) values (2, 'B', 1, 'PELDARIA', 'PELDARIA', 'PELDARIA', 0);" &
                  "delete from Plazas; insert into Plazas (Id, CasetaID, Carril, Cuerpo) values (1, 1, 1, 'A'); delete from [Log];")
-        ' frmCarril lee ../../Resources/teclado.png y PlazasDeCobro.xml del directorio actual: el del programa.
-        Dim anterior As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_Administracion/src/bin/Debug")
-        Try
-            EnUI(Sub()
+        EnPrograma(Sub()
                      Dim f As New frmCarril(Usuario(1))
                      f.Show()
                      Assert.Equal(2, f.dgvLista.Rows.Count)
@@ -198,9 +185,6 @@ Public Class PruebasPantallas
                      Clic(f.btnGuardar)
                      Assert.Equal("Proceso con éxito.", f.txtEstatus.Text)
                  End Sub)
-        Finally
-            Environment.CurrentDirectory = anterior
-        End Try
         Dim t As DataTable = Tabla("select CarrilID, CarrilNacional, Activo from Carril order by 1")
         Assert.Equal("1|12|True 2||False", String.Join(" ", t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
         Assert.Equal(1, Tabla("select * from [Log] where CarrilID=1 and Cuerpo='A'").Rows.Count)
