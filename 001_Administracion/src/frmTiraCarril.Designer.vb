@@ -93,6 +93,7 @@ Partial Class frmTiraCarril
         Me.btnPrimero.Location = New System.Drawing.Point(3, 503)
         Me.btnPrimero.Name = "btnPrimero"
         Me.btnPrimero.Size = New System.Drawing.Size(61, 61)
+        Me.btnPrimero.Text = "|<"
         Me.btnPrimero.TabIndex = 2
         '
         'btnAtras
@@ -101,6 +102,7 @@ Partial Class frmTiraCarril
         Me.btnAtras.Location = New System.Drawing.Point(67, 503)
         Me.btnAtras.Name = "btnAtras"
         Me.btnAtras.Size = New System.Drawing.Size(61, 61)
+        Me.btnAtras.Text = "<"
         Me.btnAtras.TabIndex = 3
         '
         'btnAdelante
@@ -109,6 +111,7 @@ Partial Class frmTiraCarril
         Me.btnAdelante.Location = New System.Drawing.Point(131, 503)
         Me.btnAdelante.Name = "btnAdelante"
         Me.btnAdelante.Size = New System.Drawing.Size(61, 61)
+        Me.btnAdelante.Text = ">"
         Me.btnAdelante.TabIndex = 4
         '
         'btnUltimo
@@ -117,6 +120,7 @@ Partial Class frmTiraCarril
         Me.btnUltimo.Location = New System.Drawing.Point(195, 503)
         Me.btnUltimo.Name = "btnUltimo"
         Me.btnUltimo.Size = New System.Drawing.Size(61, 61)
+        Me.btnUltimo.Text = ">|"
         Me.btnUltimo.TabIndex = 5
         '
         'btnCerrar
