@@ -67,13 +67,13 @@ Public Class frmIni
             dvLista.AllowEdit = False
             dvLista.AllowNew = False
             'Opcional, se añade de forma ascendente por el campo 'ID'
-            dvLista.Sort = "ID"
+            dvLista.Sort = "Id"
             ' Columns come from select *, so every column name read in btnGuardar_Click must exist
             ' in Plazas.
             dgvLista.DataSource = dvLista
             ' The key column cannot be typed into, so a row added in the grid cannot set its own
             ' Id.
-            dgvLista.Columns("ID").ReadOnly = True
+            dgvLista.Columns("Id").ReadOnly = True
             'Aplicar formato al datagridview
             GenerarFormatoGrid(dgvLista)
         Catch ex As Exception

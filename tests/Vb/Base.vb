@@ -21,6 +21,8 @@ Public Module Base
         Dim ruta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuracion.xml")
         Dim puerto As String = If(Environment.GetEnvironmentVariable("SQL_PUERTO"), "1433")
         File.WriteAllText(ruta, Regex.Replace(File.ReadAllText(ruta), "127\.0\.0\.1,\d+", "127.0.0.1," & puerto))
+        ' frmXML: la ruta que da Administracion.exe.config (bajo xunit, sin ensamblado de entrada, Mono no lee el .config del dominio).
+        Global.My.MySettings.Default("RutaConfiguracion") = ruta
         Dim hilo As New Thread(Sub()
                                    For Each accion As Action In _cola.GetConsumingEnumerable()
                                        accion()
@@ -80,18 +82,19 @@ Public Module Base
         Dim vistos As New HashSet(Of Form)
         Dim reloj As New System.Windows.Forms.Timer With {.Interval = 150}
         AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not f.Modal OrElse Not f.Visible OrElse Not vistos.Add(f) Then Continue For
-                                       Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       If campo IsNot Nothing Then
-                                           textos.Add(CStr(campo.GetValue(f)))
-                                           f.Close()
-                                       ElseIf responder IsNot Nothing Then
-                                           responder(f)
-                                       Else
-                                           f.Close()
-                                       End If
-                                   Next
+                                   ' Sólo la ventana modal de más arriba: un MessageBox abierto desde el Load de otro formulario va primero.
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not vistos.Contains(x))
+                                   If f Is Nothing Then Exit Sub
+                                   vistos.Add(f)
+                                   Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   If campo IsNot Nothing Then
+                                       textos.Add(CStr(campo.GetValue(f)))
+                                       f.Close()
+                                   ElseIf responder IsNot Nothing Then
+                                       responder(f)
+                                   Else
+                                       f.Close()
+                                   End If
                                End Sub
         reloj.Start()
         Try

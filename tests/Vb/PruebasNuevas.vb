@@ -15,8 +15,6 @@ Public Class PruebasNuevas
         Dim conexion As String = NConfiguracion.ObtenerValor("ConexionAccessLocal")
         Dim entregado As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_Administracion/src/Configuracion.xml"))
         File.WriteAllText(ruta, Regex.Replace(entregado, "Data Source=[^<]*", conexion))
-        ' Bajo xunit (sin ensamblado de entrada) Mono no lee el .config del dominio: la ruta se da como la da Administracion.exe.config.
-        Global.My.MySettings.Default("RutaConfiguracion") = ruta
         EnUI(Sub()
                  Dim f As New frmXML()
                  Assert.Empty(Modal(Sub() f.Show()))

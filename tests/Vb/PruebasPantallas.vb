@@ -32,7 +32,7 @@ Public Class PruebasPantallas
                  p.Show()
                  Dim botones As Button() = {p.btnExcentos, p.btnDatosCarril, p.btnTurno, p.btnTurnoDetalle, p.btnUsuario, p.btnDispositivo,
                                             p.btnTipoPago, p.btnDetallePago, p.btnModelo, p.btnTarifa, p.btnFolio, p.btnTXT, p.btnInicializar,
-                                            p.btnTiraCarril}
+                                            p.btnTiraCarril, p.Button1, p.btnReenvio, p.btnINI, p.btnLog, p.Button2}
                  For Each b As Button In botones
                      Assert.Empty(Modal(Sub() Clic(b), Sub(f)
                                                            abiertos.Add(f.GetType().Name)
@@ -41,7 +41,7 @@ Public Class PruebasPantallas
                  Next
              End Sub)
         Assert.Equal("frmExcento frmCarril frmTurno frmDetalleTurno frmUsuario frmDispositivo frmTipoPago frmDetalleTipoPago frmModelo " &
-                     "frmTarifa frmFolio frmVisor frmReset frmTiraCarril", String.Join(" ", abiertos))
+                     "frmTarifa frmFolio frmVisor frmReset frmTiraCarril CasetaMDI frmReenvioTransacciones frmIni frmLogCarril frmXML", String.Join(" ", abiertos))
     End Sub
 
     <Fact>
