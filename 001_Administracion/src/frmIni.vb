@@ -67,7 +67,7 @@ Public Class frmIni
             dvLista.AllowEdit = False
             dvLista.AllowNew = False
             'Opcional, se añade de forma ascendente por el campo 'ID'
-            dvLista.Sort = "Id"
+            dvLista.Sort = "ID"
             ' Columns come from select *, so every column name read in btnGuardar_Click must exist
             ' in Plazas.
             dgvLista.DataSource = dvLista
