@@ -49,6 +49,8 @@ static class Motor
         c.Open();
         c.CreateFunction<object?, object?, object?, object?>("tsql_texto", Tipos.Texto, isDeterministic: true);
         c.CreateFunction<object?, object?>("tsql_fecha", Tipos.FechaSql, isDeterministic: true);
+        c.CreateCollation("TSQLFECHA", Tipos.CompararFechas);
+        c.CreateCollation("TSQLDIA", Tipos.CompararDias);
         c.CreateFunction("tsql_ahora", () => Tipos.Fecha(DateTime.Now));
         c.CreateFunction("tsql_ahora_utc", () => Tipos.Fecha(DateTime.UtcNow));
         c.CreateFunction("tsql_newid", () => Guid.NewGuid().ToString("D").ToUpperInvariant());
@@ -212,8 +214,11 @@ sealed class Sesion : IDisposable
         Out.EnvCambio(18, new byte[] { 0 }, new byte[] { 0 });
     }
 
+    public static readonly bool Traza = Environment.GetEnvironmentVariable("SQLSERVER_TRAZA") == "1";
+
     void Sql(string sql)
     {
+        if (Traza) Console.Error.WriteLine("sqlite> " + sql);
         using var c = Db.CreateCommand();
         c.CommandText = sql;
         c.ExecuteNonQuery();
@@ -424,7 +429,7 @@ sealed class Sesion : IDisposable
             return;
         }
         if (p.Es("ALTER") && q.Es("TABLE")) { AlterarTabla(t, a); return; }
-        if (p.Es("ALTER") && q.Es("DATABASE") || p.EsAlguna("USE", "PRINT", "GRANT", "DENY", "REVOKE", "CHECKPOINT")) { Done(a, 0, 0, 0); return; }
+        if (p.EsAlguna("ALTER", "CREATE") && q.Es("DATABASE") || p.EsAlguna("USE", "PRINT", "GRANT", "DENY", "REVOKE", "CHECKPOINT")) { Done(a, 0, 0, 0); return; }
         if (p.EsAlguna("EXEC", "EXECUTE"))
         {
             if (q.Sim("("))
@@ -474,6 +479,7 @@ sealed class Sesion : IDisposable
     void Consulta(List<Tok> t, Ambito a, ushort cmd)
     {
         var tr = Traductor.Traducir(t, a, Filas);
+        if (Traza) Console.Error.WriteLine("sqlite> " + tr.Sql);
         using var c = Db.CreateCommand();
         c.CommandText = tr.Sql;
         Enlazar(c, a);
@@ -714,7 +720,20 @@ sealed class Sesion : IDisposable
             if (nn >= 0 && nn + 1 < resto.Count && resto[nn + 1].Es("NULL")) resto.RemoveRange(nn, 2);
             notas.Add(d[0].V);
         }
-        var cotejo = Tipos.Categoria(tipo) == "texto" ? " COLLATE NOCASE" : "";
+        for (int i = 0; i + 2 < resto.Count; i++)
+            if (resto[i].Es("DEFAULT") && resto[i + 1].T == TT.Ident && resto[i + 2].Sim("("))
+            {
+                int c = Lexico.Cierre(resto, i + 2);
+                resto.Insert(c + 1, new Tok(TT.Simbolo, ")"));
+                resto.Insert(i + 1, new Tok(TT.Simbolo, "("));
+            }
+        // Texto sin distinguir mayúsculas (intercalación CI_AS); fechas comparadas por su valor.
+        var cotejo = Tipos.Categoria(tipo) switch
+        {
+            "texto" when Tipos.Base(tipo) != "time" => " COLLATE NOCASE",
+            "fecha" => Tipos.Base(tipo) == "date" ? " COLLATE TSQLDIA" : " COLLATE TSQLFECHA",
+            _ => "",
+        };
         return $"{nombre} {tipo}{cotejo} {Lexico.Unir(Traductor.Reescribir(resto, a, 0))}";
     }
 
@@ -781,6 +800,8 @@ sealed class Sesion : IDisposable
         var ruta = d >= 0 ? t.Skip(d).FirstOrDefault(x => x.T == TT.Cadena)?.V : null;
         if (t.Count > 1 && t[1].Es("DATABASE") && ruta != null)
         {
+            // SQL Server corre en Windows: la ruta del disco usa '\' como separador.
+            if (Path.DirectorySeparatorChar != '\\') ruta = ruta.Replace('\\', Path.DirectorySeparatorChar);
             try
             {
                 if (File.Exists(ruta)) File.Delete(ruta);

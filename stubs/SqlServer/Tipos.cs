@@ -34,6 +34,30 @@ static class Tipos
     public static string Fecha(DateTime d) =>
         d.ToString(d.Ticks % TimeSpan.TicksPerSecond == 0 ? "yyyy-MM-dd HH:mm:ss" : "yyyy-MM-dd HH:mm:ss.FFFFFFF", Inv);
 
+    /// <summary>Forma canónica 'yyyy-MM-dd HH:mm:ss[.f]' de un texto de fecha, para comparar como SQL Server.</summary>
+    public static string NormalFecha(string s)
+    {
+        var t = s.Trim();
+        if (t.Length >= 10 && t[4] == '-' && t[7] == '-')
+        {
+            var hora = t[10..].TrimStart('T', ' ');
+            if (hora.Length == 0) hora = "00:00:00";
+            else if (hora.Length == 5) hora += ":00";
+            int punto = hora.IndexOf('.');
+            if (punto >= 0) hora = hora.TrimEnd('0').TrimEnd('.');
+            return t[..10] + " " + hora;
+        }
+        return LeerFecha(t, out var d) ? Fecha(d) : t;
+    }
+
+    public static int CompararFechas(string? a, string? b) => string.CompareOrdinal(NormalFecha(a ?? ""), NormalFecha(b ?? ""));
+
+    public static int CompararDias(string? a, string? b)
+    {
+        var x = NormalFecha(a ?? ""); var y = NormalFecha(b ?? "");
+        return string.CompareOrdinal(x.Length > 10 ? x[..10] : x, y.Length > 10 ? y[..10] : y);
+    }
+
     public static bool LeerFecha(string s, out DateTime d) =>
         DateTime.TryParse(s.Trim(), Inv, DateTimeStyles.AllowWhiteSpaces, out d);
 
@@ -200,7 +224,7 @@ static class Tipos
                     else return false;
                     break;
                 case TipoTds.Fecha:
-                    if (v is string st && LeerFecha(st, out var fe)) r = fe; else return false;
+                    if (v is string st && LeerFecha(st, out var fe)) r = b == "date" ? fe.Date : fe; else return false;
                     break;
                 case TipoTds.Guid:
                     if (v is string sg && Guid.TryParse(sg, out var g)) r = g;

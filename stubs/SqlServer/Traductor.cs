@@ -197,6 +197,17 @@ static class Traductor
             if (x.Count == 1 && x[0].T == TT.Var) return a.Tipo(x[0].V);
             return TipoExpresion(x, a);
         }
+        if (e[0].EsAlguna("SUM", "MAX", "MIN", "AVG") && args.Count == 1)
+        {
+            var x = args[0];
+            var tipo = x.Count == 1 && x[0].T == TT.Ident ? Esquema.TipoColumna(x[0].V)
+                : x.Count == 3 && x[1].Sim(".") && x[2].T == TT.Ident ? Esquema.TipoColumna(x[2].V) : TipoExpresion(x, a);
+            if (tipo == null || Tipos.Categoria(tipo) == "bit") return null;
+            // SUM de decimal(p,s) es decimal(38,s) en SQL Server.
+            if (e[0].Es("SUM") && Tipos.Categoria(tipo) == "decimal" && tipo.Contains(','))
+                return "decimal(38," + tipo[(tipo.IndexOf(',') + 1)..];
+            return tipo;
+        }
         return null;
     }
 
