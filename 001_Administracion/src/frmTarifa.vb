@@ -268,7 +268,7 @@ Public Class frmTarifa
             If Not EsFuenteDatosValido(_fuenteDatos) Then Exit Sub
 
             Me.cboTipoPago.DataSource = _fuenteDatos.Tables(0)
-            Me.cboTipoPago.DisplayMember = "TipoPago"
+            Me.cboTipoPago.DisplayMember = "TipoPagoID"
             Me.cboTipoPago.ValueMember = "TipoPagoID"
 
         Catch ex As Exception

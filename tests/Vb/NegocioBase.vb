@@ -67,10 +67,16 @@ Public Class NegocioDialogos
     ''' <summary>Un diálogo de archivo o carpeta que contesta con la ruta dada.</summary>
     Public Shared Function Ruta(valor As String) As Action(Of Form)
         Return Sub(f As Form)
-                   Dim dueno As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                   If TypeOf dueno Is FileDialog Then CType(dueno, FileDialog).FileName = valor
-                   If TypeOf dueno Is FolderBrowserDialog Then CType(dueno, FolderBrowserDialog).SelectedPath = valor
-                   f.DialogResult = DialogResult.OK
+                   Dim privado As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+                   Dim dueno As Object = f.GetType().GetField("owner", privado).GetValue(f)
+                   If TypeOf dueno Is FileDialog Then
+                       ' Como el usuario: escribe el nombre y oprime Abrir.
+                       CType(GetType(FileDialog).GetField("fileNameComboBox", privado).GetValue(dueno), ComboBox).Text = valor
+                       CType(GetType(FileDialog).GetField("openSaveButton", privado).GetValue(dueno), Button).PerformClick()
+                   Else
+                       CType(dueno, FolderBrowserDialog).SelectedPath = valor
+                       f.DialogResult = DialogResult.OK
+                   End If
                End Sub
     End Function
 

@@ -149,12 +149,16 @@ Public Class NegocioPruebasCasetaMDI
         EnMDI(Sub()
             ActivarCaseta(921, "Caseta Modos")
             Escribir("INSERT INTO TipoPago (TipoPagoID, Tipo, EsMarcacion, Activo, CasetaID, EsTemporal) VALUES ('EF','Efectivo',1,'Activo',921,0)")
+            Escribir("INSERT INTO TipoPago (TipoPagoID, Tipo, EsMarcacion, Activo, CasetaID, EsTemporal) VALUES ('TE','Telepeaje',1,'Activo',921,0)")
             Escribir("INSERT INTO ModoOperacion (Operacion, Impresiones, Tiempo, EsActivo) VALUES ('Modal 921',1,0,1)")
+            Escribir("INSERT INTO ModoOperacion (Operacion, Impresiones, Tiempo, EsActivo) VALUES ('Emergente 921',1,0,1)")
             Dim modo As Integer = Convert.ToInt32(Valor("SELECT OperacionID FROM ModoOperacion WHERE Operacion='Modal 921'"))
+            Dim otro As Integer = Convert.ToInt32(Valor("SELECT OperacionID FROM ModoOperacion WHERE Operacion='Emergente 921'"))
             Using d As New NegocioDialogos()
                 Dim f As FormDetalleOperacion = Incrustado(Of FormDetalleOperacion)(_mdi.Button1)
                 Assert.Equal("CasetaID:921", f.lblCasetaID.Text)
-                f.cmbmodo.SelectedValue = modo
+                ' Los tipos de pago se cargan al cambiar de modo (al abrir el combo de tipos está vacío).
+                f.cmbmodo.SelectedValue = otro : f.cmbmodo.SelectedValue = modo
                 f.cmbtipo.SelectedValue = "EF" : f.chkactive.Checked = True
                 Clic(f.btnsave)
                 Assert.Equal("1", d.Mensajes.Last())

@@ -65,9 +65,8 @@ Public Class NegocioPruebasPantallas
                  Using f As New frmExcento(Usuario(1))
                      f.Show()
                      Clic(f.btnNuevo)
-                     Dim nueva As DataRowView = f.dvLista.AddNew()
-                     nueva("Dependencia") = "Cruz Roja" : nueva("Imagen") = "cruz.png" : nueva("EsActivo") = True
-                     nueva.EndEdit()
+                     ' El renglón que el usuario captura en la cuadrícula (sin ExcentoID: alta).
+                     f.dvLista.Table.Rows.Add(DBNull.Value, "Cruz Roja", "cruz.png", True)
                      Clic(f.btnGuardar)
                      Assert.Equal(" Proceso con éxito.", f.txtEstatus.Text)
                      Dim r As DataRow = Tabla("SELECT * FROM Excentos").Rows(0)
@@ -75,8 +74,14 @@ Public Class NegocioPruebasPantallas
                      Assert.Equal(951, Convert.ToInt32(r("CasetaID")))
                      Assert.True(CBool(r("EsActivo")))
 
+                 End Using
+                 ' La edición, en otra apertura de la pantalla (Mono no vuelve a enlazar la cuadrícula
+                 ' cuando la pantalla recarga su DataView después de guardar).
+                 Using f As New frmExcento(Usuario(1))
+                     f.Show()
                      Clic(f.btnEditar)
-                     f.dvLista(0)("Dependencia") = "Cruz Roja Mexicana" : f.dvLista(0)("EsActivo") = False
+                     Dim fila As DataRowView = f.dvLista(0)
+                     fila("Dependencia") = "Cruz Roja Mexicana" : fila("EsActivo") = False : fila.EndEdit()
                      Clic(f.btnGuardar)
                      Assert.Equal(1, Numero("SELECT COUNT(*) FROM Excentos"))
                      Assert.Equal("Cruz Roja Mexicana", Valor("SELECT Dependencia FROM Excentos"))
@@ -85,7 +90,7 @@ Public Class NegocioPruebasPantallas
                      ' Sin caseta activa no se guarda.
                      Escribir("UPDATE Caseta SET EsActivo=0")
                      Clic(f.btnEditar)
-                     f.dvLista(0)("Dependencia") = "Otra"
+                     fila = f.dvLista(0) : fila("Dependencia") = "Otra" : fila.EndEdit()
                      Clic(f.btnGuardar)
                      Assert.Equal("CasetaID 0 no es válido.", f.txtEstatus.Text)
                      Assert.Equal("Cruz Roja Mexicana", Valor("SELECT Dependencia FROM Excentos"))
@@ -136,12 +141,14 @@ Public Class NegocioPruebasPantallas
         EnUI(Sub()
                  If Tabla("SELECT CasetaID FROM Caseta WHERE CasetaID=961").Rows.Count = 0 Then Escribir("INSERT INTO Caseta (CasetaID, Descripcion, EsActivo) VALUES (961,'Caseta Plazas',0)")
                  Escribir("DELETE FROM Plazas; INSERT INTO Plazas (Id, CasetaID, Carril, Cuerpo) VALUES (961, 961, 1, 'A'); INSERT INTO Plazas (Id, CasetaID, Carril, Cuerpo) VALUES (962, 1, 2, 'B')")
-                 Using f As New frmIni()
+                 Using f As New frmIni(), d As New NegocioDialogos()
                      f.Show()
+                     Assert.Empty(d.Mensajes)
                      f.cboCaseta.SelectedValue = 961
                      Assert.Equal(1, f.dvLista.Count)
                      Clic(f.btnEditar)
-                     f.dvLista(0)("TiempoPago") = 45 : f.dvLista(0)("URL") = "http://127.0.0.1/peaje" : f.dvLista(0)("MostrarAforo") = 1
+                     Dim fila As DataRowView = f.dvLista(0)
+                     fila("TiempoPago") = 45 : fila("URL") = "http://127.0.0.1/peaje" : fila("MostrarAforo") = 1 : fila.EndEdit()
                      Clic(f.btnGuardar)
                      Assert.Equal(" Proceso con éxito.", f.txtEstatus.Text)
                      Dim r As DataRow = Tabla("SELECT * FROM Plazas WHERE Id=961").Rows(0)
@@ -149,6 +156,7 @@ Public Class NegocioPruebasPantallas
                      Assert.Equal("http://127.0.0.1/peaje", r("URL"))
                      Assert.Equal(1, Convert.ToInt32(r("MostrarAforo")))
                      Assert.Equal(0, Numero("SELECT TiempoPago FROM Plazas WHERE Id=962"))
+                     Assert.Empty(d.Mensajes)
                  End Using
              End Sub)
     End Sub

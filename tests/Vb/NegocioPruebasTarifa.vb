@@ -36,11 +36,11 @@ Public Class NegocioPruebasTarifa
         Next
     End Sub
 
-    Private Shared Sub Fechas(f As frmTarifa, inicio As Date, fin As Date)
-        Using d As New NegocioDialogos(Fecha(inicio), Fecha(fin))
-            Clic(f.PictureBox1)
-            Clic(f.PictureBox2)
-        End Using
+    Private Shared Sub Fechas(f As frmTarifa, d As NegocioDialogos, inicio As Date, fin As Date)
+        d.Agregar(Fecha(inicio))
+        Clic(f.PictureBox1)
+        d.Agregar(Fecha(fin))
+        Clic(f.PictureBox2)
     End Sub
 
     <Fact>
@@ -48,10 +48,10 @@ Public Class NegocioPruebasTarifa
         EnUI(Sub()
             Dim inicio As Date = Today.AddDays(1).AddHours(8)
             Dim fin As Date = Today.AddDays(365)
-            Using f As New frmTarifa()
+            Using f As New frmTarifa(), d As New NegocioDialogos()
                 f.Show()
                 Clic(f.btnNuevo)
-                Fechas(f, inicio, fin)
+                Fechas(f, d, inicio, fin)
                 Assert.Equal(inicio.ToString("yyyy-MM-dd HH:mm:ss"), f.lblFechaInicio.Text)
                 Importes(f, "10")
                 f.cboTipoPago.SelectedValue = "PT941"
@@ -68,7 +68,7 @@ Public Class NegocioPruebasTarifa
 
                 ' La misma tarifa (pago y fecha de inicio) no se da de alta dos veces.
                 Clic(f.btnNuevo)
-                Fechas(f, inicio, fin)
+                Fechas(f, d, inicio, fin)
                 Importes(f, "11")
                 f.cboTipoPago.SelectedValue = "PT941"
                 Clic(f.btnGuardar)
@@ -104,7 +104,7 @@ Public Class NegocioPruebasTarifa
                 f.cboTipoPago.SelectedValue = "PT941"
                 Clic(f.btnGuardar)   ' la fecha fin es hoy
                 Assert.Equal("La fecha fin es menor o igual a la fecha actual.", d.Mensajes.Last())
-                Fechas(f, Today.AddDays(1), Today.AddDays(30))
+                Fechas(f, d, Today.AddDays(1), Today.AddDays(30))
                 f.txtT05C.Text = "diez"
                 Clic(f.btnGuardar)
                 Assert.Equal("Importe incorrecto.", d.Mensajes.Last())
