@@ -114,6 +114,35 @@ Public Class NegocioPruebasTarifa
     End Sub
 
     <Fact>
+    Public Sub frmTarifa_EjesExcedentesPersonalizadosConFrmEdicionTarifa()
+        EnUI(Sub()
+                 Using f As New frmTarifa(), d As New NegocioDialogos()
+                     f.Show()
+                     Clic(f.btnNuevo)
+                     Fechas(f, d, Today.AddDays(2), Today.AddDays(60))
+                     Importes(f, "40")
+                     f.cboTipoPago.SelectedValue = "PT941"
+                     d.Agregar(Sub(v As Form)
+                                   Dim e As frmEdicionTarifa = CType(v, frmEdicionTarifa)
+                                   e.txtTarifaA1.Text = "3" : e.txtTarifaC5P.Text = "7"
+                                   Clic(e.btnGuardar)
+                               End Sub)
+                     Clic(f.chekPersonalizarEE)
+                     Assert.True(f.chekPersonalizarEE.Checked)
+                     Clic(f.btnGuardar)
+                     Assert.Equal("Alta con éxito.", f.lblEstatus.Text)
+                 End Using
+                 Dim t As DataTable = Tabla("SELECT VehiculoID, ImporteEjeLigero, ImporteEjePesado, MEE FROM Tarifa WHERE TipoPagoID='PT941'")
+                 Assert.Equal(13, t.Rows.Count)
+                 Dim clase As Func(Of String, DataRow) = Function(v) t.Select("VehiculoID='" & v & "'")(0)
+                 Assert.Equal(3D, CDec(clase("T01A")("ImporteEjeLigero")))
+                 Assert.Equal(7D, CDec(clase("T05C")("ImporteEjePesado")))
+                 Assert.Equal(0D, CDec(clase("T05C")("ImporteEjeLigero")))
+                 Assert.All(t.Rows.Cast(Of DataRow)(), Sub(r) Assert.True(CBool(r("MEE"))))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub frmTarifa_ImportaArchivoSql()
         EnUI(Sub()
             Dim archivo As String = Path.Combine(Path.GetTempPath(), "tarifas_prueba.sql")
