@@ -731,6 +731,7 @@ sealed class Sesion : IDisposable
         var cotejo = Tipos.Categoria(tipo) switch
         {
             "texto" when Tipos.Base(tipo) != "time" => " COLLATE NOCASE",
+            "guid" => " COLLATE NOCASE",
             "fecha" => Tipos.Base(tipo) == "date" ? " COLLATE TSQLDIA" : " COLLATE TSQLFECHA",
             _ => "",
         };
