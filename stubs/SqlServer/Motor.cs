@@ -468,8 +468,8 @@ sealed class Sesion : IDisposable
             Out.Error(50000, clase, msg, a.Proc ?? "", 1, info: true);
             return;
         }
-        if (p.T == TT.Ident && !p.Q && !Palabras.Contains(p.V) && (Motor.ExisteProc(p.V) || p.V.StartsWith("sp_", StringComparison.OrdinalIgnoreCase)))
-        { Exec(t, 0, a); return; }
+        // Un nombre suelto al comienzo es la llamada a un procedimiento (EXEC implícito).
+        if (p.T == TT.Ident && !Palabras.Contains(p.V)) { Exec(t, 0, a); return; }
         if (p.Es("SELECT") && q.T == TT.Var && t.Count > 2 && t[2].Sim("=")) { Asignar(t, a); return; }
         ushort cmd = p.Es("INSERT") ? (ushort)0xC3 : p.Es("DELETE") ? (ushort)0xC4 : p.Es("UPDATE") ? (ushort)0xC5 : p.EsAlguna("SELECT", "WITH") ? (ushort)0xC1 : (ushort)0;
         Consulta(t, a, cmd);
