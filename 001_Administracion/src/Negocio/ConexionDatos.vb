@@ -157,30 +157,42 @@ Namespace Negocio
         Public Function GuardarDatosUsuario(casetaID As Integer, usuarioID As Integer, nombre As String, paterno As String,
                                             materno As String, password As Integer, usuarioTipoID As String, activo As String,
                                             edicion As Boolean) As Exception
-            Dim columnas As String() = {"Nombre", "ApellidoPaterno", "ApellidoMaterno", "Password", "UsuarioTipoID", "Activo", "CasetaID"}
-            Dim valores As Object() = {nombre, paterno, materno, password, CInt(usuarioTipoID), activo, casetaID}
-            If Not edicion Then
-                columnas = columnas.Concat({"Fecha"}).ToArray()
-                valores = valores.Concat({CObj(Now)}).ToArray()
-            End If
-            Return Guardar("Usuario", edicion, {"UsuarioID"}, {usuarioID}, columnas, valores)
+            Try
+                Dim columnas As String() = {"Nombre", "ApellidoPaterno", "ApellidoMaterno", "Password", "UsuarioTipoID", "Activo", "CasetaID"}
+                Dim valores As Object() = {nombre, paterno, materno, password, CInt(usuarioTipoID), activo, casetaID}
+                If Not edicion Then
+                    columnas = columnas.Concat({"Fecha"}).ToArray()
+                    valores = valores.Concat({CObj(Now)}).ToArray()
+                End If
+                Return Guardar("Usuario", edicion, {"UsuarioID"}, {usuarioID}, columnas, valores)
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 
         Public Function GuardarDatosModelo(solicitarDatos As Boolean, casetaID As Integer, consecutivoID As String, tipoPagoID As String,
                                            folio As Boolean, imprime As Boolean, barrera As Boolean, ticket As String,
                                            titulacion As String, edicion As Boolean) As Exception
-            Dim columnas As String() = {"TipoPagoID", "Folio", "Imprime", "Barrera", "Ticket", "Titulacion", "SolicitarDatos", "CasetaID"}
-            Dim valores As Object() = {tipoPagoID, folio, imprime, barrera, ticket, titulacion, solicitarDatos, casetaID}
-            If edicion Then Return Guardar("Tickets", True, {"ConsecutivoID"}, {CInt(consecutivoID)}, columnas, valores)
-            Return Guardar("Tickets", False, {}, {}, columnas, valores)
+            Try
+                Dim columnas As String() = {"TipoPagoID", "Folio", "Imprime", "Barrera", "Ticket", "Titulacion", "SolicitarDatos", "CasetaID"}
+                Dim valores As Object() = {tipoPagoID, folio, imprime, barrera, ticket, titulacion, solicitarDatos, casetaID}
+                If edicion Then Return Guardar("Tickets", True, {"ConsecutivoID"}, {CInt(consecutivoID)}, columnas, valores)
+                Return Guardar("Tickets", False, {}, {}, columnas, valores)
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 
         Public Function GuardarExcento(casetaID As Integer, excentoID As String, dependencia As String, imagen As String,
                                        esActivo As Boolean, edicion As Boolean) As Exception
-            Dim columnas As String() = {"Dependencia", "Imagen", "EsActivo", "CasetaID"}
-            Dim valores As Object() = {dependencia, imagen, esActivo, casetaID}
-            If edicion Then Return Guardar("Excentos", True, {"ExcentoID"}, {CInt(excentoID)}, columnas, valores)
-            Return Guardar("Excentos", False, {}, {}, columnas, valores)
+            Try
+                Dim columnas As String() = {"Dependencia", "Imagen", "EsActivo", "CasetaID"}
+                Dim valores As Object() = {dependencia, imagen, esActivo, casetaID}
+                If edicion Then Return Guardar("Excentos", True, {"ExcentoID"}, {CInt(excentoID)}, columnas, valores)
+                Return Guardar("Excentos", False, {}, {}, columnas, valores)
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 
         Public Function EliminarDatosPagoDetalle(tipoPagoID As String) As Exception
@@ -213,8 +225,12 @@ Namespace Negocio
 
         Public Function GuardarDatosLog(usuarioID As String, menuID As Integer, observacion As String, carrilID As Integer,
                                         cuerpo As String) As Exception
-            Return Guardar("[Log]", False, {}, {}, {"UsuarioID", "MenuID", "Observacion", "Fecha", "CarrilID", "Cuerpo"},
-                           {CInt(usuarioID), menuID, observacion, Now, carrilID, cuerpo})
+            Try
+                Return Guardar("[Log]", False, {}, {}, {"UsuarioID", "MenuID", "Observacion", "Fecha", "CarrilID", "Cuerpo"},
+                               {CInt(usuarioID), menuID, observacion, Now, carrilID, cuerpo})
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 #End Region
 
@@ -229,18 +245,22 @@ Namespace Negocio
                                            barreraPosCierra As String, semaforoAlto As String, semaforoSigue As String,
                                            marquesinaCR As String, marquesinaIAV As String, marquesinaOperacion As String,
                                            sonidoAlarma As String, retardo As String, ip As Integer, edicion As Boolean) As Exception
-            Dim columnas As String() = {"CasetaID", "TCP2", "ComandoAbre", "ComandoCierre", "ComandoPrefijo", "ClaveID", "Password",
-                                        "Dispositivo", "SubMarca", "Marca", "IPInterna", "IPExterna", "TCP", "FTP", "SerialInferior",
-                                        "SerialSuperior", "Velocidad", "Activo", "Catalogo", "BarreraPre", "BarreraPosAbre",
-                                        "BarreraPosCierra", "SemaforoAlto", "SemaforoSigue", "MarquesinaCR", "MarquesinaIAV",
-                                        "MarquesinaOperacion", "SonidoAlarma", "Retardo", "IP"}
-            Dim valores As Object() = {casetaID, tcp2, comandoAbre, comandoCierre, comandoPrefijo, userID, pws,
-                                       dispositivo, subMarca, marca, ipInterna, ipExterna, tcp, ftp, Numero(serialInferior),
-                                       Numero(serialSuperior), Numero(velocidad), activo, catalogo, Numero(barreraPre), Numero(barreraPosAbre),
-                                       Numero(barreraPosCierra), Numero(semaforoAlto), Numero(semaforoSigue), Numero(marquesinaCR), Numero(marquesinaIAV),
-                                       Numero(marquesinaOperacion), Numero(sonidoAlarma), Numero(retardo), ip <> 0}
-            If edicion Then Return Guardar("Dispositivo", True, {"DispositivoID"}, {CInt(dispositivoID)}, columnas, valores)
-            Return Guardar("Dispositivo", False, {}, {}, columnas, valores)
+            Try
+                Dim columnas As String() = {"CasetaID", "TCP2", "ComandoAbre", "ComandoCierre", "ComandoPrefijo", "ClaveID", "Password",
+                                            "Dispositivo", "SubMarca", "Marca", "IPInterna", "IPExterna", "TCP", "FTP", "SerialInferior",
+                                            "SerialSuperior", "Velocidad", "Activo", "Catalogo", "BarreraPre", "BarreraPosAbre",
+                                            "BarreraPosCierra", "SemaforoAlto", "SemaforoSigue", "MarquesinaCR", "MarquesinaIAV",
+                                            "MarquesinaOperacion", "SonidoAlarma", "Retardo", "IP"}
+                Dim valores As Object() = {casetaID, tcp2, comandoAbre, comandoCierre, comandoPrefijo, userID, pws,
+                                           dispositivo, subMarca, marca, ipInterna, ipExterna, tcp, ftp, Numero(serialInferior),
+                                           Numero(serialSuperior), Numero(velocidad), activo, catalogo, Numero(barreraPre), Numero(barreraPosAbre),
+                                           Numero(barreraPosCierra), Numero(semaforoAlto), Numero(semaforoSigue), Numero(marquesinaCR), Numero(marquesinaIAV),
+                                           Numero(marquesinaOperacion), Numero(sonidoAlarma), Numero(retardo), ip <> 0}
+                If edicion Then Return Guardar("Dispositivo", True, {"DispositivoID"}, {CInt(dispositivoID)}, columnas, valores)
+                Return Guardar("Dispositivo", False, {}, {}, columnas, valores)
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 
         ''' <summary>Texto numérico (con la cultura actual, como lo da NumericUpDown.Value) a Decimal.</summary>
@@ -262,22 +282,26 @@ Namespace Negocio
                                            unidadUSB As String, sentidoID As Object, mostrarDisplay As Integer, mostrarMarcacion As Integer,
                                            mini As Integer, tipoTXT As String, plaza As String, activo As Integer, consecutivo As Integer,
                                            edicion As Boolean) As Exception
-            Dim columnas As String() = {"CarrilID", "CarrilNacional", "Cuerpo", "CasetaID", "Caseta", "TramoID", "Tramo", "IPServidor",
-                                        "Telepeaje", "FTP", "Operacion", "OperacionID", "Aforo", "Tolerancia", "EsReversible",
-                                        "IPReversible", "EsManual", "IVA", "TiempoEAP", "OmitirTolerancia", "MaximoDE", "OpcionesCorte",
-                                        "ValidaLogin", "MostrarConfiguracion", "ForzarCorte", "ImprimirTira", "EncriptarTira", "PDFTira",
-                                        "IPFPLocal", "SolicitarFondoInicial", "SolicitarAutorizacion", "SolicitarPlacas", "MostrarTramos",
-                                        "MismaTarifaTramos", "CobrarEEL", "UnidadUSB", "SentidoID", "TipoTXT", "MostrarDisplay",
-                                        "MostrarMarcacion", "Mini", "Plaza", "Activo"}
-            Dim valores As Object() = {CInt(carrilID), carrilNacional, cuerpo, CInt(casetaID), caseta, CInt(tramoID), tramo, ipServidor,
-                                       telepeaje, ftp, operacion, CInt(operacionID), aforo, tolerancia, esReversible,
-                                       ipReversible, esManual, CInt(iva), tiempoEAP, omitirTolerancia, maximoDE, opcionesCorte,
-                                       validaLogin, mostrarConfiguracion, forzarCorte, imprimirTira, encriptarTira, pdfTira,
-                                       ipFPLocal, solicitarFondoInicial, solicitarAutorizacion, solicitarPlacas, mostrarTramos,
-                                       mismaTarifaTramos, cobrarEEL, unidadUSB, CInt(sentidoID), tipoTXT, mostrarDisplay,
-                                       mostrarMarcacion, mini, plaza, activo}
-            If edicion Then Return Guardar("Carril", True, {"Consecutivo"}, {consecutivo}, columnas, valores)
-            Return Guardar("Carril", False, {}, {}, columnas, valores)
+            Try
+                Dim columnas As String() = {"CarrilID", "CarrilNacional", "Cuerpo", "CasetaID", "Caseta", "TramoID", "Tramo", "IPServidor",
+                                            "Telepeaje", "FTP", "Operacion", "OperacionID", "Aforo", "Tolerancia", "EsReversible",
+                                            "IPReversible", "EsManual", "IVA", "TiempoEAP", "OmitirTolerancia", "MaximoDE", "OpcionesCorte",
+                                            "ValidaLogin", "MostrarConfiguracion", "ForzarCorte", "ImprimirTira", "EncriptarTira", "PDFTira",
+                                            "IPFPLocal", "SolicitarFondoInicial", "SolicitarAutorizacion", "SolicitarPlacas", "MostrarTramos",
+                                            "MismaTarifaTramos", "CobrarEEL", "UnidadUSB", "SentidoID", "TipoTXT", "MostrarDisplay",
+                                            "MostrarMarcacion", "Mini", "Plaza", "Activo"}
+                Dim valores As Object() = {CInt(carrilID), carrilNacional, cuerpo, CInt(casetaID), caseta, CInt(tramoID), tramo, ipServidor,
+                                           telepeaje, ftp, operacion, CInt(operacionID), aforo, tolerancia, esReversible,
+                                           ipReversible, esManual, CInt(iva), tiempoEAP, omitirTolerancia, maximoDE, opcionesCorte,
+                                           validaLogin, mostrarConfiguracion, forzarCorte, imprimirTira, encriptarTira, pdfTira,
+                                           ipFPLocal, solicitarFondoInicial, solicitarAutorizacion, solicitarPlacas, mostrarTramos,
+                                           mismaTarifaTramos, cobrarEEL, unidadUSB, CInt(sentidoID), tipoTXT, mostrarDisplay,
+                                           mostrarMarcacion, mini, plaza, activo}
+                If edicion Then Return Guardar("Carril", True, {"Consecutivo"}, {consecutivo}, columnas, valores)
+                Return Guardar("Carril", False, {}, {}, columnas, valores)
+            Catch ex As Exception
+                Return ex
+            End Try
         End Function
 
         ''' <summary>Columnas de Plazas en el orden de los argumentos de GuardarPlaza.</summary>
