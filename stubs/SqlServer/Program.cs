@@ -22,6 +22,8 @@ for (int i = 0; i < args.Length; i++)
 ruta ??= Path.Combine(Path.GetTempPath(), "sqlserver-stand-in.db");
 var carpeta = Path.GetDirectoryName(Path.GetFullPath(ruta));
 if (!string.IsNullOrEmpty(carpeta)) Directory.CreateDirectory(carpeta);
+// Base nueva: un -wal/-shm que quedó de una base borrada no debe volver a aplicarse.
+if (!File.Exists(ruta)) foreach (var resto in new[] { "-wal", "-shm", "-journal" }) File.Delete(ruta + resto);
 
 Motor.Iniciar(ruta);
 using (var s = new Sesion())
