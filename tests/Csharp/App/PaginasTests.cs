@@ -258,7 +258,7 @@ public class PaginasTests : BunitContext, IAsyncLifetime
     [InlineData("Android", "/mobile-login")]
     public async Task SesionRechazadaPorLaApiCierraLaSesionYVuelveAlIngreso(string plataforma, string destino)
     {
-        Dispositivo.Instalar(plataforma: plataforma);
+        Dispositivo.Instalar(AppPrueba.Datos, plataforma);
         await Ingresar();
         Services.GetRequiredService<LoginPreferencesService>().Recordar(Estado.CurrentUser!);
         var layout = Layout();
@@ -311,7 +311,7 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Assert.Empty(Layout().FindAll("nav.mobile-bottom-nav"));
         await DisposeComponentsAsync();
 
-        Dispositivo.Instalar(plataforma: "Android");
+        Dispositivo.Instalar(AppPrueba.Datos, "Android");
         var layout = Layout();
         var enlaces = layout.FindAll("nav.mobile-bottom-nav a").Select(a => a.GetAttribute("href")).ToList();
         Assert.Equal(["/Home", "/Configuracion", "/Configuracion", "/Configuracion", "/Configuracion"], enlaces);
@@ -453,7 +453,7 @@ public class PaginasTests : BunitContext, IAsyncLifetime
     [Fact]
     public async Task ActualizacionAvisadaEnAndroidSeDescargaYPideInstalarse()
     {
-        Dispositivo.Instalar(plataforma: "Android");
+        Dispositivo.Instalar(AppPrueba.Datos, "Android");
         await Services.GetRequiredService<SystemStateService>().CargarAsync();
         var proveedor = Proveedores();
         var intentos = global::Android.App.Application.Context.ActividadesIniciadas;
@@ -474,7 +474,7 @@ public class PaginasTests : BunitContext, IAsyncLifetime
     [Fact]
     public async Task EnAndroidElMenuDeLaFilaAbreLasComprasDelClienteYSeGrabanSusCambios()
     {
-        Dispositivo.Instalar(plataforma: "Android");
+        Dispositivo.Instalar(AppPrueba.Datos, "Android");
         var userAcc = await IngresarConLicencia();
         var nombre = Unico("Hugo");
         var idCliente = (await Api.GrabarClienteAsync(userAcc, new ClienteDto { Nombres = nombre, Apellidos = "Vera", Telefono = "1155556666" })).Objeto!.Id;

@@ -15,7 +15,7 @@ internal static class AppPrueba
     public static string ApiUrl => (Environment.GetEnvironmentVariable("API_URL") ?? "http://127.0.0.1:5090").TrimEnd('/') + "/";
 
     // Una carpeta de preferencias por corrida: cada Servicios() es un arranque nuevo sobre ella.
-    private static readonly string Datos = Directory.CreateTempSubdirectory("app-pruebas-").FullName;
+    public static readonly string Datos = Directory.CreateTempSubdirectory("app-pruebas-").FullName;
 
     public static IServiceProvider Servicios()
     {
