@@ -54,14 +54,21 @@ probar() {
   dotnet build tests/Csharp/Tests.csproj -v q -nologo
   iniciar_sql; iniciar_smtp; iniciar_api
   local rc=0
-  dotnet test tests/Csharp/Tests.csproj --no-build -v q --logger "console;verbosity=normal" || rc=1
+  dotnet test tests/Csharp/Tests.csproj --no-build -v q --logger "console;verbosity=normal" 2>&1 | tee "$TMP/cs.log" || rc=1
   parar
-  if [ -f tests/Vb/PruebasVb.vbproj ]; then
-    dotnet build tests/Vb/PruebasVb.vbproj -v q -nologo
-    iniciar_sql
-    ( cd tests/Vb/bin/Debug && MONO_IOMAP=all xvfb-run -a mono "$RAIZ/.tools/xunit.runner.console/tools/net472/xunit.console.exe" PruebasVb.dll ) || rc=1
-    parar
-  fi
+  dotnet build tests/Vb/PruebasVb.vbproj -v q -nologo
+  iniciar_sql
+  ( cd tests/Vb/bin/Debug && MONO_IOMAP=all xvfb-run -a mono "$RAIZ/.tools/xunit.runner.console/tools/net472/xunit.console.exe" PruebasVb.dll ) 2>&1 | tee "$TMP/vb.log" || rc=1
+  parar
+  # Resumen de las dos corridas (C# con dotnet test, VB con la consola de xunit bajo Mono)
+  local cs vb
+  cs=$(grep -oE 'Failed: +[0-9]+, Passed: +[0-9]+' "$TMP/cs.log" | tail -1 | tr -dc '0-9,' ) || true
+  vb=$(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' "$TMP/vb.log" | tail -1 | tr -dc '0-9,') || true
+  awk -v cs="$cs" -v vb="$vb" 'BEGIN { split(cs,c,","); split(vb,v,",");
+    pasaron = c[2] + v[1] - v[2] - v[3] - v[4]; fallaron = c[1] + v[2] + v[3];
+    printf "C#: %d passed, %d failed; VB: %d passed, %d failed\n", c[2], c[1], v[1]-v[2]-v[3]-v[4], v[2]+v[3];
+    printf "%d passed, %d failed\n", pasaron, fallaron }'
+  [ -n "$cs" ] && [ -n "$vb" ] || rc=1
   return $rc
 }
 
