@@ -62,13 +62,14 @@ probar() {
   parar
   # Resumen de las dos corridas (C# con dotnet test, VB con la consola de xunit bajo Mono)
   local cs vb
-  cs=$(grep -oE 'Failed: +[0-9]+, Passed: +[0-9]+' "$TMP/cs.log" | tail -1 | tr -dc '0-9,' ) || true
+  cs=$(printf '%s,%s' "$(grep -oE '^ +Failed: [0-9]+' "$TMP/cs.log" | tr -dc '0-9')" \
+    "$(grep -oE '^ +Passed: [0-9]+' "$TMP/cs.log" | tr -dc '0-9')")
   vb=$(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' "$TMP/vb.log" | tail -1 | tr -dc '0-9,') || true
   awk -v cs="$cs" -v vb="$vb" 'BEGIN { split(cs,c,","); split(vb,v,",");
     pasaron = c[2] + v[1] - v[2] - v[3] - v[4]; fallaron = c[1] + v[2] + v[3];
     printf "C#: %d passed, %d failed; VB: %d passed, %d failed\n", c[2], c[1], v[1]-v[2]-v[3]-v[4], v[2]+v[3];
     printf "%d passed, %d failed\n", pasaron, fallaron }'
-  [ -n "$cs" ] && [ -n "$vb" ] || rc=1
+  [ "$cs" != "," ] && [ -n "$vb" ] || rc=1
   return $rc
 }
 
