@@ -277,8 +277,11 @@ namespace Microsoft.AspNetCore.Components.WebView.Maui
                 ctx.Response.StatusCode = 404;
                 return;
             }
-            ctx.Response.StatusCode = estado;
             var html = cabeceras.TryGetValue("Content-Type", out var tipo) && tipo.StartsWith("text/html");
+            // As the native web view, a page load starts at the view's StartPath (the app's own routes, and its
+            // licence check, then lead on from there): the host page asked for at another address goes there.
+            if (html && ctx.Request.Path != _actual!.StartPath) { contenido.Dispose(); ctx.Response.Redirect(_actual.StartPath); return; }
+            ctx.Response.StatusCode = estado;
             foreach (var (k, v) in cabeceras)
                 if (!(html && k.Equals("Content-Length", StringComparison.OrdinalIgnoreCase)))
                     ctx.Response.Headers[k] = v;
