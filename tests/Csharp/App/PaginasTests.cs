@@ -331,15 +331,20 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Estado.Logout();
         var proveedor = Proveedores();
 
+        // La página valida la sesión con la API antes de ir al inicio; la navegación no vuelve a dibujarla.
+        var alInicio = new TaskCompletionSource();
+        Navegacion.LocationChanged += (_, e) => { if (new Uri(e.Location).AbsolutePath == "/Home") alInicio.TrySetResult(); };
         Render<Login>();
-        Assert.Equal("/Home", new Uri(Navegacion.Uri).AbsolutePath);
+        await alInicio.Task.WaitAsync(Espera);
         Assert.Equal(guid, Estado.CurrentUser?.UserAcc);
 
-        preferencias.Logout();
+        // Una sesión recordada que la API ya no reconoce se olvida y se pide el ingreso.
+        preferencias.Recordar(new LoginResponse { UserAccSt = global::PELDARA.Seguridad.Encriptacion.Encrypt(Guid.NewGuid().ToString()) });
         Estado.Logout();
         Navegacion.NavigateTo("/");
         Render<Login>();
         proveedor.WaitForAssertion(() => Assert.Contains("¿Olvidaste tu contraseña?", proveedor.Markup), Espera);
+        Assert.Null(preferencias.ObtenerSesion());
         Assert.Equal("/", new Uri(Navegacion.Uri).AbsolutePath);
         await proveedor.InvokeAsync(() => proveedor.FindAll("input")[0].Input("demo"));
         await proveedor.InvokeAsync(() => proveedor.FindAll("input")[1].Input("Demo_2026"));

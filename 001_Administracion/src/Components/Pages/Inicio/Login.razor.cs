@@ -14,6 +14,7 @@ public partial class Login : ComponentBase
     [Inject] private NavigationManager Navigation { get; set; } = default!;
     [Inject] private LoginState LoginState { get; set; } = default!;
     [Inject] private LoginPreferencesService LoginPreferences { get; set; } = default!;
+    [Inject] private ApiService ApiService { get; set; } = default!;
 
     protected override async Task OnAfterRenderAsync(bool firstRender)
     {
@@ -21,7 +22,16 @@ public partial class Login : ComponentBase
         if (!firstRender) return;
 
         if (LoginState.CurrentUser is null && LoginPreferences.ObtenerSesion() is { } recordada)
+        {
             LoginState.Login(recordada);
+            // La sesión guardada se valida de nuevo (novedades 1.1.24): si la API ya no la reconoce,
+            // se olvida aquí y se pide el ingreso, antes de que MainLayout la use.
+            if ((await ApiService.ObtenerDashboardAsync(recordada.UserAcc)).CodeReturn == Modelos.Utilidades.CodeReturn.INVALID_CREDENTIALS)
+            {
+                LoginPreferences.Logout();
+                LoginState.Logout();
+            }
+        }
 
         if (LoginState.CurrentUser is null)
         {
