@@ -95,6 +95,25 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         });
 
     [Fact]
+    public async Task PerfilCambiaNombreYCorreoEnLaApi()
+    {
+        await AppPrueba.Ingresar(_app, "perfil", "Perfil_2026");
+        var nombre = Unico("perfil").Replace(' ', '_');
+        var perfil = Render<Administracion.Components.Pages.Usuarios.Perfil>();
+        // Los campos se editan en pantalla (bUnit escribiría igual en un campo deshabilitado).
+        Assert.All(new[] { "Usuario", "Email" }, c => Assert.False(Campo(perfil, c).HasAttribute("disabled") || Campo(perfil, c).HasAttribute("readonly")));
+        await Escribir(perfil, "Usuario", nombre);
+        await Escribir(perfil, "Email", $"{nombre}@frostcore.test");
+        await Boton(perfil, "Guardar cambios");
+        perfil.WaitForAssertion(() => Assert.Contains("Se envió un mail para confirmar el correo.", perfil.Markup), Espera);
+        // El nombre nuevo es el usuario con el que se ingresa; el correo nuevo queda sin verificar.
+        var r = await Api.LoginAsync(new LoginRequest { Usuario = nombre, Password = "Perfil_2026" });
+        Assert.True(r.Correcto, r.Mensaje);
+        Assert.Equal($"{nombre}@frostcore.test", r.Objeto!.Mail);
+        Assert.False(r.Objeto.MailVerificado);
+    }
+
+    [Fact]
     public async Task ClienteNuevoDesdeLaGrillaQuedaEnLaApiYSeBusca()
     {
         await IngresarConLicencia();
