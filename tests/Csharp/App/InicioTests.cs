@@ -51,7 +51,8 @@ public class InicioTests(ITestOutputHelper salida)
             Assert.True((await http.GetAsync(recurso)).IsSuccessStatusCode, recurso);
 
         await using var navegador = await InicioNavegador.AbrirAsync(url.ToString());
-        await navegador.EsperarAsync(Dialogo);
+        // La dirección inicial muestra MainLayout (barra y menú) con el diálogo de ingreso.
+        await navegador.EsperarAsync($"{Dialogo} && {Principal}");
         Assert.Contains("Iniciar Sesión", (string?)await navegador.EvaluarAsync("document.body.innerText"));
         await navegador.EvaluarAsync("""
             (() => {
@@ -62,7 +63,7 @@ public class InicioTests(ITestOutputHelper salida)
             """);
         await Task.Delay(300);
         await navegador.EvaluarAsync("[...document.querySelectorAll('.mud-dialog button')].find(b => b.innerText.trim().toUpperCase() === 'INGRESAR').click()");
-        await navegador.EsperarAsync(Principal);
+        await navegador.EsperarAsync("location.pathname === '/Home'");
         Assert.Equal("demo", servicios.GetRequiredService<LoginState>().CurrentUser?.Nombre);
         var captura = Path.Combine(Path.GetTempPath(), "app-inicio.png");
         await navegador.CapturarAsync(captura);

@@ -280,7 +280,7 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Dispositivo.Instalar(AppPrueba.Datos, plataforma);
         await Ingresar();
         Services.GetRequiredService<LoginPreferencesService>().Recordar(Estado.CurrentUser!);
-        var layout = Layout();
+        var layout = Render<Administracion.Components.Routes>();
         await layout.InvokeAsync(() => Navegacion.NavigateTo("/Home"));
         var avisos = 0;
         Api.SesionExpirada += () => avisos++;
@@ -291,6 +291,12 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Assert.Contains("sesión", r.Mensaje);
         Assert.Equal(1, avisos);
         layout.WaitForAssertion(() => Assert.Equal(destino, new Uri(Navegacion.Uri).AbsolutePath), Espera);
+        // Un solo diálogo Login y sin caída; en escritorio la entrada queda en MainLayout.
+        void UnLogin() => Assert.Single(layout.FindAll(".mud-dialog"), d => d.TextContent.Contains("¿Olvidaste tu contraseña?"));
+        layout.WaitForAssertion(UnLogin, Espera);
+        await Task.Delay(500);
+        UnLogin();
+        Assert.Equal(plataforma == "Windows", layout.FindAll(".mud-appbar").Any());
         Assert.Null(Estado.CurrentUser);
         Assert.Null(Services.GetRequiredService<LoginPreferencesService>().ObtenerSesion());
     }
@@ -348,7 +354,6 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         preferencias.Recordar(Estado.CurrentUser!);
         var guid = Estado.CurrentUser!.UserAcc;
         Estado.Logout();
-        var proveedor = Proveedores();
 
         // La página valida la sesión con la API antes de ir al inicio; la navegación no vuelve a dibujarla.
         var alInicio = new TaskCompletionSource();
@@ -359,16 +364,18 @@ public class PaginasTests : BunitContext, IAsyncLifetime
 
         // Una sesión recordada que la API ya no reconoce se olvida y se pide el ingreso.
         preferencias.Recordar(new LoginResponse { UserAccSt = global::PELDARA.Seguridad.Encriptacion.Encrypt(Guid.NewGuid().ToString()) });
+        // Aquí por /, en MainLayout: un solo diálogo Login, en el proveedor de MainLayout.
         Estado.Logout();
         Navegacion.NavigateTo("/");
-        Render<Login>();
-        proveedor.WaitForAssertion(() => Assert.Contains("¿Olvidaste tu contraseña?", proveedor.Markup), Espera);
+        var rutas = Render<Administracion.Components.Routes>();
+        rutas.WaitForAssertion(() => Assert.Contains("¿Olvidaste tu contraseña?", rutas.Markup), Espera);
         Assert.Null(preferencias.ObtenerSesion());
         Assert.Equal("/", new Uri(Navegacion.Uri).AbsolutePath);
-        await proveedor.InvokeAsync(() => proveedor.FindAll("input")[0].Input("demo"));
-        await proveedor.InvokeAsync(() => proveedor.FindAll("input")[1].Input("Demo_2026"));
-        await Boton(proveedor, "Ingresar");
-        proveedor.WaitForAssertion(() => Assert.Equal("/Home", new Uri(Navegacion.Uri).AbsolutePath), Espera);
+        Assert.Single(rutas.FindAll(".mud-dialog"), d => d.TextContent.Contains("¿Olvidaste tu contraseña?"));
+        await rutas.InvokeAsync(() => rutas.FindAll(".mud-dialog input")[0].Input("demo"));
+        await rutas.InvokeAsync(() => rutas.FindAll(".mud-dialog input")[1].Input("Demo_2026"));
+        await Boton(rutas, "Ingresar");
+        rutas.WaitForAssertion(() => Assert.Equal("/Home", new Uri(Navegacion.Uri).AbsolutePath), Espera);
         Assert.True(Estado.IsLoggedIn);
     }
 

@@ -5,7 +5,7 @@ using MudBlazor;
 namespace Administracion.Components.Pages.Inicio;
 
 /// <summary>
-/// Entrada de la app (/ y /login en escritorio, /mobile-login en Android). Retoma la sesión
+/// Entrada de la app (/login en escritorio, /mobile-login en Android; / es Entrada, en MainLayout). Retoma la sesión
 /// recordada; si no hay, pide el ingreso con el diálogo Login. Con sesión, / es el inicio.
 /// </summary>
 public partial class Login : ComponentBase
@@ -18,8 +18,11 @@ public partial class Login : ComponentBase
 
     protected override async Task OnAfterRenderAsync(bool firstRender)
     {
-        // Después del primer render, cuando el proveedor de diálogos de BlankLayout ya existe.
+        // Después del primer render, cuando el proveedor de diálogos del layout ya existe.
         if (!firstRender) return;
+        // Si se llegó navegando, el proveedor de diálogos cierra todos los diálogos en esa misma
+        // navegación; se espera a que termine para no abrir uno que se cierre enseguida.
+        await Task.Yield();
 
         if (LoginState.CurrentUser is null && LoginPreferences.ObtenerSesion() is { } recordada)
         {
