@@ -278,18 +278,16 @@ public class PaginasTests : BunitContext, IAsyncLifetime
     public async Task SesionRechazadaPorLaApiCierraLaSesionYVuelveAlIngreso(string plataforma, string destino)
     {
         Dispositivo.Instalar(AppPrueba.Datos, plataforma);
-        await Ingresar();
+        // Una sesión que la API no conoce, con licencia (de la prueba) para llegar a la grilla.
+        Estado.Login(new LoginResponse { UserAccSt = global::PELDARA.Seguridad.Encriptacion.Encrypt(Guid.NewGuid().ToString()), Licencia = new EstadoLicenciaDto { Activa = true } });
         Services.GetRequiredService<LoginPreferencesService>().Recordar(Estado.CurrentUser!);
-        var layout = Render<Administracion.Components.Routes>();
-        await layout.InvokeAsync(() => Navegacion.NavigateTo("/Home"));
         var avisos = 0;
         Api.SesionExpirada += () => avisos++;
+        Navegacion.NavigateTo("/ClientesGrilla");
+        var layout = Render<Administracion.Components.Routes>();
 
-        var r = await Api.ObtenerClientesAsync(Guid.NewGuid());
-
-        Assert.False(r.Correcto);
-        Assert.Contains("sesión", r.Mensaje);
-        Assert.Equal(1, avisos);
+        // La grilla deja de pedir con la sesión rechazada: un solo aviso.
+        layout.WaitForAssertion(() => Assert.Equal(1, avisos), Espera);
         layout.WaitForAssertion(() => Assert.Equal(destino, new Uri(Navegacion.Uri).AbsolutePath), Espera);
         // Un solo diálogo Login y sin caída; en escritorio la entrada queda en MainLayout.
         void UnLogin() => Assert.Single(layout.FindAll(".mud-dialog"), d => d.TextContent.Contains("¿Olvidaste tu contraseña?"));

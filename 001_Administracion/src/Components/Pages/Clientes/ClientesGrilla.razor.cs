@@ -43,7 +43,9 @@ public partial class ClientesGrilla : ComponentBase
     {
         if (LoginState.CurrentUser is null) { Navigation.NavigateTo("/", false, false); return; }
         var g = await ApiService.ObtenerGruposAsync(LoginState.CurrentUser.UserAcc);
-        if (g.Correcto) Grupos = (g.Objeto ?? []).Where(x => x.Tipo == "Clientes").ToList();
+        // Una sesión rechazada ya cerró la sesión (SesionExpirada): no se sigue pidiendo con ella.
+        if (!g.Correcto) { Snackbar.Add(g.Mensaje, Severity.Error); return; }
+        Grupos = (g.Objeto ?? []).Where(x => x.Tipo == "Clientes").ToList();
         await Cargar();
     }
 

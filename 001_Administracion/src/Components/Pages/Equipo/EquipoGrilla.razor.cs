@@ -22,9 +22,12 @@ public partial class EquipoGrilla : ComponentBase
         if (LoginState.CurrentUser is null) { Navigation.NavigateTo("/", false, false); return; }
         // Grupos y estados son los que el diálogo ofrece para elegir.
         var g = await ApiService.ObtenerGruposAsync(LoginState.CurrentUser.UserAcc);
-        if (g.Correcto) Grupos = (g.Objeto ?? []).Where(x => x.Tipo == "Equipo").ToList();
+        // Una sesión rechazada ya cerró la sesión (SesionExpirada): no se sigue pidiendo con ella.
+        if (!g.Correcto) { Snackbar.Add(g.Mensaje, Severity.Error); return; }
+        Grupos = (g.Objeto ?? []).Where(x => x.Tipo == "Equipo").ToList();
         var e = await ApiService.ObtenerEstadosEquipoAsync(LoginState.CurrentUser.UserAcc);
-        if (e.Correcto) Estados = e.Objeto ?? [];
+        if (!e.Correcto) { Snackbar.Add(e.Mensaje, Severity.Error); return; }
+        Estados = e.Objeto ?? [];
         await Cargar();
     }
 
