@@ -40,7 +40,7 @@ public partial class EquipoGrilla : ComponentBase
 
     /// <summary>
     /// Graba lo que devuelve el diálogo. Los seguimientos que se anotaron mientras el integrante
-    /// era nuevo quedan en SeguimientosIniciales y se graban después, con el Id ya asignado.
+    /// era nuevo viajan en SeguimientosIniciales y la API los graba después del integrante, con su Id.
     /// </summary>
     private async Task Abrir(EquipoDto miembro)
     {
@@ -56,24 +56,11 @@ public partial class EquipoGrilla : ComponentBase
         if (res is null || res.Canceled || res.Data is not EquipoDto editado)
             return;
 
-        // Los seguimientos van aparte, una sola vez, cuando el integrante ya tiene Id.
-        var iniciales = editado.SeguimientosIniciales;
-        editado.SeguimientosIniciales = [];
         var r = await ApiService.GrabarMiembroEquipoAsync(LoginState.CurrentUser!.UserAcc, editado);
         if (!r.Correcto)
         {
             Snackbar.Add(r.Mensaje, Severity.Error);
             return;
-        }
-
-        if (editado.Id == 0 && r.Objeto is not null)
-        {
-            foreach (var s in iniciales)
-            {
-                s.IdEquipo = r.Objeto.Id;
-                var rs = await ApiService.AgregarSeguimientoEquipoAsync(LoginState.CurrentUser!.UserAcc, s);
-                if (!rs.Correcto) Snackbar.Add(rs.Mensaje, Severity.Error);
-            }
         }
 
         Snackbar.Add("Integrante guardado.", Severity.Success);
