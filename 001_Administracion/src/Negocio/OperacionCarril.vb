@@ -7,10 +7,8 @@ Namespace Negocio
     ''' lee con LeerSQL el script de tarifas que después ejecuta.
     ''' </summary>
     Public Class OperacionCarril
-        Private _datos As ConexionDatos
-
+        ''' <summary>datos no se usa: LeerSQL solo lee el archivo (frmTarifa pasa Nothing).</summary>
         Public Sub New(datos As ConexionDatos)
-            _datos = datos
         End Sub
 
         ''' <summary>Texto completo del archivo .sql indicado.</summary>
