@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports Negocio
 
 Namespace Administracion
@@ -17,8 +18,8 @@ Public Class frmLogin
         Dim usuario As Integer, password As Long
         Dim fuente As DataSet = Nothing
         If Integer.TryParse(txtUsuario.Text.Trim, usuario) And Long.TryParse(txtPassword.Text.Trim, password) Then
-            fuente = _datos.ObtenerFuenteDeDatos("select * from Usuario where UsuarioID=" & usuario & _
-                                                 " and Password=" & password & " and Activo='Activo'")
+            fuente = _datos.ObtenerFuenteDeDatos("select * from Usuario where UsuarioID=@UsuarioID and Password=@Password and Activo='Activo'",
+                                                 New SqlParameter("@UsuarioID", usuario), New SqlParameter("@Password", password))
         End If
 
         If Not _datos.EsFuenteDatosValido(fuente) Then

@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports Negocio
 
 Namespace Administracion
@@ -16,7 +17,8 @@ Public Class frmTiraCarril
     ''' La tira del carril elegido: sus transacciones (Aforo) en orden de fecha.
     ''' </summary>
     Private Sub CargarTira()
-        Dim fuente As DataSet = _datos.ObtenerFuenteDeDatos("select * from Aforo where CarrilID=" & Val(cboCarril.Text) & " order by Fecha;")
+        Dim fuente As DataSet = _datos.ObtenerFuenteDeDatos("select * from Aforo where CarrilID=@CarrilID order by Fecha;",
+                                                            New SqlParameter("@CarrilID", Val(cboCarril.Text)))
         If _datos.EsFuenteDatosValido(fuente) Then
             dgvTira.DataSource = fuente.Tables(0)
         Else

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
 
 Namespace Negocio
     ''' <summary>
@@ -24,11 +23,12 @@ Namespace Negocio
             Return conexion
         End Function
 
-        ''' <summary>Ejecuta la consulta y regresa sus resultados; Nothing si falla.</summary>
-        Public Function ObtenerFuenteDeDatos(consulta As String) As DataSet
+        ''' <summary>Ejecuta la consulta con sus parámetros (@nombre) y regresa sus resultados; Nothing si falla.</summary>
+        Public Function ObtenerFuenteDeDatos(consulta As String, ParamArray parametros() As SqlParameter) As DataSet
             Try
                 Using conexion As SqlConnection = AbrirConexion()
                     Using adaptador As New SqlDataAdapter(consulta, conexion)
+                        adaptador.SelectCommand.Parameters.AddRange(parametros)
                         Dim datos As New DataSet
                         adaptador.Fill(datos)
                         Return datos
@@ -68,11 +68,12 @@ Namespace Negocio
             End Try
         End Function
 
-        ''' <summary>Ejecuta sentencias que no regresan filas (sin transacción: BACKUP, DBCC…).</summary>
-        Public Function Actualizar(consulta As String) As Exception
+        ''' <summary>Ejecuta sentencias que no regresan filas (sin transacción: BACKUP, DBCC…), con sus parámetros (@nombre).</summary>
+        Public Function Actualizar(consulta As String, ParamArray parametros() As SqlParameter) As Exception
             Try
                 Using conexion As SqlConnection = AbrirConexion()
                     Using comando As New SqlCommand(consulta, conexion)
+                        comando.Parameters.AddRange(parametros)
                         comando.CommandTimeout = 0
                         comando.ExecuteNonQuery()
                     End Using
@@ -102,42 +103,38 @@ Namespace Negocio
             End Try
         End Function
 
-        ''' <summary>Valor como literal T-SQL: texto entre comillas, fechas yyyy-MM-dd HH:mm:ss, lógicos 1/0.</summary>
-        Private Shared Function Literal(valor As Object) As String
-            If valor Is Nothing OrElse IsDBNull(valor) Then Return "NULL"
-            If TypeOf valor Is Boolean Then Return IIf(CBool(valor), "1", "0")
-            If TypeOf valor Is Date Then Return "'" & CDate(valor).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
-            If TypeOf valor Is String Then Return "'" & CStr(valor).Replace("'", "''") & "'"
-            Return Convert.ToString(valor, CultureInfo.InvariantCulture)
+        ''' <summary>Agrega el valor como parámetro @pN (Nothing va como NULL) y regresa su nombre.</summary>
+        Private Shared Function Marcador(parametros As List(Of SqlParameter), valor As Object) As String
+            Dim nombre As String = "@p" & parametros.Count
+            parametros.Add(New SqlParameter(nombre, If(valor, DBNull.Value)))
+            Return nombre
         End Function
 
         ''' <summary>UPDATE tabla SET columnas=valores WHERE llaves=valores, o INSERT de llaves y columnas.</summary>
         Private Function Guardar(tabla As String, edicion As Boolean, llaves As String(), valoresLlave As Object(),
                                  columnas As String(), valores As Object()) As Exception
             Dim sql As String
+            Dim parametros As New List(Of SqlParameter)
             If edicion Then
                 Dim asignaciones As New List(Of String)
                 For i As Integer = 0 To columnas.Length - 1
-                    asignaciones.Add(columnas(i) & "=" & Literal(valores(i)))
+                    asignaciones.Add(columnas(i) & "=" & Marcador(parametros, valores(i)))
                 Next
                 Dim condiciones As New List(Of String)
                 For i As Integer = 0 To llaves.Length - 1
-                    condiciones.Add(llaves(i) & "=" & Literal(valoresLlave(i)))
+                    condiciones.Add(llaves(i) & "=" & Marcador(parametros, valoresLlave(i)))
                 Next
                 sql = "UPDATE " & tabla & " SET " & String.Join(",", asignaciones) & " WHERE " & String.Join(" AND ", condiciones)
             Else
                 Dim nombres As New List(Of String)(llaves)
                 nombres.AddRange(columnas)
-                Dim literales As New List(Of String)
-                For Each v As Object In valoresLlave
-                    literales.Add(Literal(v))
+                Dim marcadores As New List(Of String)
+                For Each v As Object In valoresLlave.Concat(valores)
+                    marcadores.Add(Marcador(parametros, v))
                 Next
-                For Each v As Object In valores
-                    literales.Add(Literal(v))
-                Next
-                sql = "INSERT INTO " & tabla & " (" & String.Join(",", nombres) & ") VALUES (" & String.Join(",", literales) & ")"
+                sql = "INSERT INTO " & tabla & " (" & String.Join(",", nombres) & ") VALUES (" & String.Join(",", marcadores) & ")"
             End If
-            Return Actualizar(sql)
+            Return Actualizar(sql, parametros.ToArray())
         End Function
 #End Region
 
@@ -196,7 +193,7 @@ Namespace Negocio
         End Function
 
         Public Function EliminarDatosPagoDetalle(tipoPagoID As String) As Exception
-            Return Actualizar("DELETE FROM DetalleTipoPago WHERE TipoPagoID=" & Literal(tipoPagoID))
+            Return Actualizar("DELETE FROM DetalleTipoPago WHERE TipoPagoID=@TipoPagoID", New SqlParameter("@TipoPagoID", tipoPagoID))
         End Function
 
         Public Function GuardarDatosPagoDetalle(casetaID As Integer, tipoPagoID As String, vehiculoID As String) As Exception
@@ -220,7 +217,7 @@ Namespace Negocio
 
         ''' <summary>Marca como no enviados los aforos entre las dos fechas para que se vuelvan a enviar.</summary>
         Public Function CambiarEstatusEnvioAforo(desde As DateTime, hasta As DateTime) As Exception
-            Return Actualizar("UPDATE Aforo SET Enviado=0 WHERE Fecha BETWEEN " & Literal(desde) & " AND " & Literal(hasta))
+            Return Actualizar("UPDATE Aforo SET Enviado=0 WHERE Fecha BETWEEN @Desde AND @Hasta", New SqlParameter("@Desde", desde), New SqlParameter("@Hasta", hasta))
         End Function
 
         Public Function GuardarDatosLog(usuarioID As String, menuID As Integer, observacion As String, carrilID As Integer,
