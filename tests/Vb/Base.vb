@@ -124,16 +124,16 @@ Public Module Base
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function
 
-    ''' <summary>Consulta directa a la base, para leer lo que escribió un formulario.</summary>
-    Public Function Tabla(consulta As String) As DataTable
+    ''' <summary>Consulta directa a la base (con sus parámetros @nombre), para leer lo que escribió un formulario.</summary>
+    Public Function Tabla(consulta As String, ParamArray parametros() As SqlParameter) As DataTable
         Dim datos As New ConexionDatos(True, 0)
-        Dim fuente As DataSet = datos.ObtenerFuenteDeDatos(consulta)
+        Dim fuente As DataSet = datos.ObtenerFuenteDeDatos(consulta, parametros)
         Assert.True(fuente IsNot Nothing, "falló la consulta: " & consulta)
         Return fuente.Tables(0)
     End Function
 
-    Public Sub Escribir(sentencia As String)
-        Dim falla As Exception = New ConexionDatos(True, 0).Actualizar(sentencia)
+    Public Sub Escribir(sentencia As String, ParamArray parametros() As SqlParameter)
+        Dim falla As Exception = New ConexionDatos(True, 0).Actualizar(sentencia, parametros)
         Assert.True(falla Is Nothing, If(falla Is Nothing, "", falla.Message))
     End Sub
 

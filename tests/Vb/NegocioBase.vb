@@ -8,18 +8,19 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Module NegocioBD
     ''' <summary>Primer valor de la consulta (Nothing si no hay filas).</summary>
-    Public Function Valor(consulta As String) As Object
-        Dim t As DataTable = Tabla(consulta)
+    Public Function Valor(consulta As String, ParamArray parametros() As SqlParameter) As Object
+        Dim t As DataTable = Tabla(consulta, parametros)
         Return If(t.Rows.Count > 0, t.Rows(0)(0), Nothing)
     End Function
 
     ''' <summary>Deja activa sólo la caseta indicada (muchas pantallas usan "Top 1 ... EsActivo=1").</summary>
     Public Sub ActivarCaseta(casetaID As Integer, descripcion As String)
         Escribir("UPDATE Caseta SET EsActivo=0")
-        If Tabla("SELECT CasetaID FROM Caseta WHERE CasetaID=" & casetaID).Rows.Count = 0 Then
-            Escribir("INSERT INTO Caseta (CasetaID, Descripcion, EsActivo) VALUES (" & casetaID & ",'" & descripcion & "',1)")
+        If Tabla("SELECT CasetaID FROM Caseta WHERE CasetaID=@CasetaID", New SqlParameter("@CasetaID", casetaID)).Rows.Count = 0 Then
+            Escribir("INSERT INTO Caseta (CasetaID, Descripcion, EsActivo) VALUES (@CasetaID,@Descripcion,1)",
+                     New SqlParameter("@CasetaID", casetaID), New SqlParameter("@Descripcion", descripcion))
         Else
-            Escribir("UPDATE Caseta SET EsActivo=1 WHERE CasetaID=" & casetaID)
+            Escribir("UPDATE Caseta SET EsActivo=1 WHERE CasetaID=@CasetaID", New SqlParameter("@CasetaID", casetaID))
         End If
     End Sub
 

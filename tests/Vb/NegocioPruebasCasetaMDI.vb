@@ -111,12 +111,12 @@ Public Class NegocioPruebasCasetaMDI
                 Dim id As String = fila("OperacionID").ToString()
 
                 ClicCelda(f, "dgvmodooperacion_CellClick", f.dgvmodooperacion, 4, Renglon(f.dgvmodooperacion, 0, id))
-                Assert.False(CBool(Valor("SELECT EsActivo FROM ModoOperacion WHERE OperacionID=" & id)))
+                Assert.False(CBool(Valor("SELECT EsActivo FROM ModoOperacion WHERE OperacionID=@id", New SqlParameter("@id", id))))
 
                 ClicCelda(f, "dgvmodooperacion_CellClick", f.dgvmodooperacion, 5, Renglon(f.dgvmodooperacion, 0, id))
                 Assert.Equal("Multimodal prueba", f.txtoperacion.Text)
                 f.nudimpresiones.Value = 3 : Clic(f.btnsave)
-                Assert.Equal(3, Convert.ToInt32(Valor("SELECT Impresiones FROM ModoOperacion WHERE OperacionID=" & id)))
+                Assert.Equal(3, Convert.ToInt32(Valor("SELECT Impresiones FROM ModoOperacion WHERE OperacionID=@id", New SqlParameter("@id", id))))
             End Using
                  End Sub)
     End Sub
@@ -139,7 +139,7 @@ Public Class NegocioPruebasCasetaMDI
                 Assert.DoesNotContain(f.cmbtramo.Items.Cast(Of DataRowView)(), Function(r As DataRowView) CInt(r("Id")) = 811)
 
                 ClicCelda(f, "dgvtramocaseta_CellMouseClick", f.dgvtramocaseta, 5, Renglon(f.dgvtramocaseta, 0, id))
-                Assert.False(CBool(Valor("SELECT Activo FROM CasetaTramo WHERE Consecutivo=" & id)))
+                Assert.False(CBool(Valor("SELECT Activo FROM CasetaTramo WHERE Consecutivo=@id", New SqlParameter("@id", id))))
             End Using
                  End Sub)
     End Sub
@@ -162,12 +162,12 @@ Public Class NegocioPruebasCasetaMDI
                 f.cmbtipo.SelectedValue = "EF" : f.chkactive.Checked = True
                 Clic(f.btnsave)
                 Assert.Equal("1", d.Mensajes.Last())
-                Dim fila As DataRow = Tabla("SELECT Consecutivo, Activo FROM ModoOperacionDetalle WHERE CasetaID=921 AND TipoPagoID='EF' AND OperacionID=" & modo).Rows(0)
+                Dim fila As DataRow = Tabla("SELECT Consecutivo, Activo FROM ModoOperacionDetalle WHERE CasetaID=921 AND TipoPagoID='EF' AND OperacionID=@modo", New SqlParameter("@modo", modo)).Rows(0)
                 Assert.True(CBool(fila("Activo")))
                 Dim i As Integer = Renglon(f.dgvoperacion, 0, fila("Consecutivo").ToString())
                 Assert.Equal("Efectivo", f.dgvoperacion.Rows(i).Cells(3).Value)
                 ClicCelda(f, "dgvoperacion_CellMouseClick", f.dgvoperacion, 5, i)
-                Assert.False(CBool(Valor("SELECT Activo FROM ModoOperacionDetalle WHERE Consecutivo=" & fila("Consecutivo").ToString())))
+                Assert.False(CBool(Valor("SELECT Activo FROM ModoOperacionDetalle WHERE Consecutivo=@Consecutivo", New SqlParameter("@Consecutivo", fila("Consecutivo")))))
             End Using
                  End Sub)
     End Sub
@@ -185,7 +185,7 @@ Public Class NegocioPruebasCasetaMDI
                 Assert.Equal(1, f.dgvtipo.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                 ClicCelda(f, "dgvtipo_CellClick", f.dgvtipo, 2, 0)
                 f.txttipo.Text = "Barrera prueba 2" : Clic(f.btnsavetipo)
-                Assert.Equal("Barrera prueba 2", Valor("SELECT Descripcion FROM TipoAlarma WHERE TipoAlarmaID=" & tipo))
+                Assert.Equal("Barrera prueba 2", Valor("SELECT Descripcion FROM TipoAlarma WHERE TipoAlarmaID=@tipo", New SqlParameter("@tipo", tipo)))
 
                 ' La lista de tipos del combo se carga al abrir: se vuelve a abrir el formulario.
                 f.Close() : f.Dispose()
@@ -193,14 +193,14 @@ Public Class NegocioPruebasCasetaMDI
                 f.cmbtipo.SelectedValue = CInt(tipo) : f.txtalarma.Text = "Barrera no abre"
                 Clic(f.btnsavealarma)
                 Assert.Equal("1", d.Mensajes.Last())
-                Dim alarma As String = Valor("SELECT AlarmaID FROM Alarma WHERE Descripcion='Barrera no abre' AND TipoAlarmaID=" & tipo).ToString()
+                Dim alarma As String = Valor("SELECT AlarmaID FROM Alarma WHERE Descripcion='Barrera no abre' AND TipoAlarmaID=@tipo", New SqlParameter("@tipo", tipo)).ToString()
 
                 Teclear(f, "txtbuscaralarma_KeyUp", f.txtbuscaralarma, "no abre")
                 Dim i As Integer = Renglon(f.dgvalarma, 0, alarma)
                 Assert.Equal("Barrera prueba 2", f.dgvalarma.Rows(i).Cells(2).Value)
                 ClicCelda(f, "dgvalarma_CellClick", f.dgvalarma, 4, i)
                 f.txtalarma.Text = "Barrera no cierra" : Clic(f.btnsavealarma)
-                Assert.Equal("Barrera no cierra", Valor("SELECT Descripcion FROM Alarma WHERE AlarmaID=" & alarma))
+                Assert.Equal("Barrera no cierra", Valor("SELECT Descripcion FROM Alarma WHERE AlarmaID=@alarma", New SqlParameter("@alarma", alarma)))
 
                 f.txtalarma.Text = "" : Clic(f.btnsavealarma)
                 Assert.Equal("El campo nombre no puede ir vacío", d.Mensajes.Last())

@@ -6,8 +6,8 @@ Imports Administracion
 ''' frmReenvioTransacciones y frmReset, manejados por sus controles y revisando la base.
 ''' </summary>
 Public Class NegocioPruebasPantallas
-    Private Shared Function Numero(consulta As String) As Integer
-        Return Convert.ToInt32(Valor(consulta))
+    Private Shared Function Numero(consulta As String, ParamArray parametros() As SqlParameter) As Integer
+        Return Convert.ToInt32(Valor(consulta, parametros))
     End Function
 
     Private Shared Sub ClicFila(f As Form, grid As DataGridView, fila As Integer)
@@ -103,8 +103,8 @@ Public Class NegocioPruebasPantallas
         EnUI(Sub()
                  Escribir("INSERT INTO ModoOperacion (Operacion, Impresiones, Tiempo, EsActivo) VALUES ('Modo folio',1,0,1)")
                  Dim modo As Integer = Numero("SELECT OperacionID FROM ModoOperacion WHERE Operacion='Modo folio'")
-                 Escribir("INSERT INTO Folio (Folio, Secuencial, OperacionID, Sentido) VALUES (120, 7, " & modo & ", 'A')")
-                 Dim consecutivo As Integer = Numero("SELECT Consecutivo FROM Folio WHERE OperacionID=" & modo)
+                 Escribir("INSERT INTO Folio (Folio, Secuencial, OperacionID, Sentido) VALUES (120, 7, @modo, 'A')", New SqlParameter("@modo", modo))
+                 Dim consecutivo As Integer = Numero("SELECT Consecutivo FROM Folio WHERE OperacionID=@modo", New SqlParameter("@modo", modo))
                  Using f As New frmFolio(), d As New NegocioDialogos()
                      f.Show()
                      Dim fila As Integer = f.dgvLista.Rows.Cast(Of DataGridViewRow)().First(Function(g) CInt(g.Cells("Consecutivo").Value) = consecutivo).Index
@@ -124,12 +124,12 @@ Public Class NegocioPruebasPantallas
                      f.txtSecuencial.Text = ""
                      Clic(f.btnGuardar)
                      Assert.Equal("Campo Secuencial está vacío.", d.Mensajes.Last())
-                     Assert.Equal(120, Numero("SELECT Folio FROM Folio WHERE Consecutivo=" & consecutivo))
+                     Assert.Equal(120, Numero("SELECT Folio FROM Folio WHERE Consecutivo=@Consecutivo", New SqlParameter("@Consecutivo", consecutivo)))
 
                      f.txtSecuencial.Text = "3"
                      Clic(f.btnGuardar)
                      Assert.Equal("Alta con Éxito.", f.txtEstatus.Text)
-                     Dim r As DataRow = Tabla("SELECT * FROM Folio WHERE Consecutivo=" & consecutivo).Rows(0)
+                     Dim r As DataRow = Tabla("SELECT * FROM Folio WHERE Consecutivo=@Consecutivo", New SqlParameter("@Consecutivo", consecutivo)).Rows(0)
                      Assert.Equal(50, Convert.ToInt32(r("Folio")))
                      Assert.Equal(3, Convert.ToInt32(r("Secuencial")))
                  End Using
@@ -195,7 +195,7 @@ Public Class NegocioPruebasPantallas
         EnUI(Sub()
                  Escribir("DELETE FROM Aforo")
                  For Each fecha As String In {"2026-01-10 10:00:00", "2026-01-11 10:00:00", "2026-01-20 10:00:00"}
-                     Escribir("INSERT INTO Aforo (Fecha, CarrilID, VehiculoID, Enviado) VALUES ('" & fecha & "', 1, 'T01A', 1)")
+                     Escribir("INSERT INTO Aforo (Fecha, CarrilID, VehiculoID, Enviado) VALUES (@Fecha, 1, 'T01A', 1)", New SqlParameter("@Fecha", CDate(fecha)))
                  Next
                  Using f As New frmReenvioTransacciones(), d As New NegocioDialogos()
                      f.Show()

@@ -188,10 +188,11 @@ Public Class NegocioPruebasTarifa
         EnUI(Sub()
             For Each p As String() In {New String() {"2030-01-01 00:00:00", "1"}, New String() {"2031-01-01 00:00:00", "0"}}
                 For Each clase As String In {"T01A", "T01M"}
-                    Escribir("INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo) VALUES (941, 841, 'PT941', '" & clase & "', 10, '" & p(0) & "', '2032-01-01 00:00:00', " & p(1) & ")")
+                    Escribir("INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo) VALUES (941, 841, 'PT941', @clase, 10, @FechaInicio, '2032-01-01 00:00:00', @Activo)",
+                             New SqlParameter("@clase", clase), New SqlParameter("@FechaInicio", CDate(p(0))), New SqlParameter("@Activo", p(1) = "1"))
                 Next
             Next
-            Dim activos As Func(Of String, Integer) = Function(f) Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE Activo=1 AND FechaInicio='" & f & "'"))
+            Dim activos As Func(Of String, Integer) = Function(f) Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE Activo=1 AND FechaInicio=@FechaInicio", New SqlParameter("@FechaInicio", CDate(f))))
             Using c As New frmConsultaTarifas(), d As New NegocioDialogos()
                 c.Show()
                 Assert.Equal(2, c.dgvLista.Rows.Count)
