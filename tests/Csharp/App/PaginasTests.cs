@@ -305,6 +305,9 @@ public class PaginasTests : BunitContext, IAsyncLifetime
         Estado.Login(new LoginResponse { DebeCambiarPass = true, UserAccSt = global::PELDARA.Seguridad.Encriptacion.Encrypt(Guid.NewGuid().ToString()) });
         var layout = Layout();
         layout.WaitForAssertion(() => Assert.Contains("Tenés que cambiar tu contraseña antes de continuar.", layout.Markup), Espera);
+        // Otro render del layout con el diálogo abierto no abre un segundo diálogo.
+        layout.Render();
+        Assert.Single(layout.FindAll(".mud-dialog"));
 
         layout.InvokeAsync(() => layout.FindAll(".mud-dialog button").First(b => b.TextContent.Trim() == "Cancelar").Click());
 

@@ -12,6 +12,7 @@ namespace Administracion.Components.Layout;
 public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, IDisposable
 {
     private bool _novedadesRevisadas;
+    private bool _cambioClaveAbierto;
 
     [Microsoft.AspNetCore.Components.Inject]
     public LoginState LoginState { get; set; }
@@ -70,6 +71,9 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
 
     private async Task ForzarCambioClave()
     {
+        if (_cambioClaveAbierto)
+            return;
+        _cambioClaveAbierto = true;
         var parameters = new DialogParameters { { "Forzado", true } };
         var options = new DialogOptions
         {
@@ -81,6 +85,7 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
 
         var dialog = await DialogService.ShowAsync<Administracion.Components.Pages.Usuarios.CambioClave>("Cambiar contraseña", parameters, options);
         var result = await dialog.Result;
+        _cambioClaveAbierto = false;
 
         // The forced dialog cannot be closed by backdrop or Escape. Cancelling is the only way out
         // without changing the password, and it ends the session.
@@ -277,7 +282,7 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
             proveedor.AddComponentParameter(13, "OnCancelar", EventCallback.Factory.Create(this, (Func<Task>)OnCancelarClick));
             // Keeps a reference to the rendered spinner instance. It is updated on each render
             // that recreates the component.
-            proveedor.AddComponentReferenceCapture(14, referencia => spinner = (SpinnerProgreso)referencia);
+            proveedor.AddComponentReferenceCapture(14, referencia => SpinnerInstance = spinner = (SpinnerProgreso)referencia);
             proveedor.CloseComponent();
             proveedor.AddMarkupContent(15, "\r\n\r\n    ");
 
