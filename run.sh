@@ -31,10 +31,15 @@ iniciar_sql() {
   PIDS+=($!); esperar_puerto "$SQL_PUERTO" "SQL Server stand-in"
 }
 
-# Servidor SMTP: la herramienta dotnet Rnwood.Smtp4dev, en .tools/
+# Servidor SMTP: la herramienta dotnet Rnwood.Smtp4dev, en .tools/, con STARTTLS (Mail.EnviarTexto lo exige).
+# Su certificado para 127.0.0.1 se hace en cada arranque; los procesos de run.sh lo aceptan por SSL_CERT_FILE.
 iniciar_smtp() {
   [ -x .tools/smtp4dev ] || dotnet tool install Rnwood.Smtp4dev --version 3.15.0 --tool-path .tools >/dev/null
-  .tools/smtp4dev --smtpport="$SMTP_PUERTO" --urls="http://127.0.0.1:$SMTP_WEB_PUERTO" --tlsmode=None \
+  openssl req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=127.0.0.1 -addext subjectAltName=IP:127.0.0.1 \
+    -keyout "$TMP/smtp.key" -out "$TMP/smtp.crt" 2>/dev/null
+  export SSL_CERT_FILE="$TMP/smtp.crt"
+  .tools/smtp4dev --smtpport="$SMTP_PUERTO" --urls="http://127.0.0.1:$SMTP_WEB_PUERTO" --tlsmode=StartTls \
+    --tlscertificate="$TMP/smtp.crt" --tlscertificateprivatekey="$TMP/smtp.key" \
     --db="" --hostname=127.0.0.1 --bindaddress=127.0.0.1 --imapport= --pop3port= --nousersettings > "$TMP/smtp.log" 2>&1 &
   PIDS+=($!); esperar_puerto "$SMTP_PUERTO" "smtp4dev"; esperar_puerto "$SMTP_WEB_PUERTO" "smtp4dev (web)"
 }

@@ -62,9 +62,9 @@ namespace PELDARA.Utilidades
 
                 try
                 {
-                    // StartTlsWhenAvailable upgrades to TLS only if the server offers STARTTLS;
-                    // otherwise the session stays in plain text.
-                    client.Connect(mailConfig.Smtp, mailConfig.Port, SecureSocketOptions.StartTlsWhenAvailable);
+                    // StartTls requires the server to offer STARTTLS; otherwise Connect fails
+                    // instead of continuing in plain text.
+                    client.Connect(mailConfig.Smtp, mailConfig.Port, SecureSocketOptions.StartTls);
                 }
                 catch (Exception ex)
                 {

@@ -53,4 +53,35 @@ public class MailTests
 
         Assert.StartsWith("Error en envio de mail: Error conectando al servidor SMTP: ", error.Message);
     }
+
+    [Fact]
+    public async Task ServidorSinStartTlsNoRecibeUsuarioNiClave()
+    {
+        // Un servidor SMTP que ofrece AUTH pero no STARTTLS: anota cada orden que le llega.
+        var servidor = new TcpListener(IPAddress.Loopback, 0);
+        servidor.Start();
+        var ordenes = new List<string>();
+        var atender = Task.Run(async () =>
+        {
+            using var cliente = await servidor.AcceptTcpClientAsync();
+            using var flujo = cliente.GetStream();
+            using var lector = new StreamReader(flujo);
+            using var escritor = new StreamWriter(flujo) { NewLine = "\r\n", AutoFlush = true };
+            await escritor.WriteLineAsync("220 127.0.0.1 listo");
+            for (var orden = await lector.ReadLineAsync(); orden != null; orden = await lector.ReadLineAsync())
+            {
+                ordenes.Add(orden);
+                await escritor.WriteLineAsync(orden.StartsWith("EHLO") ? "250-127.0.0.1\r\n250 AUTH PLAIN LOGIN"
+                    : orden.StartsWith("QUIT") ? "221 chau" : "535 rechazado");
+            }
+        });
+
+        var error = Assert.Throws<Exception>(() => Mail.EnviarTexto(Config(((IPEndPoint)servidor.LocalEndpoint).Port),
+            new MailDestino("Ana Paz", "ana@cliente.test"), new MailDatos { Asunto = "x", Cuerpo = "y" }));
+        await atender.WaitAsync(TimeSpan.FromSeconds(10));
+        servidor.Stop();
+
+        Assert.StartsWith("Error en envio de mail: Error conectando al servidor SMTP: ", error.Message);
+        Assert.DoesNotContain(ordenes, o => o.StartsWith("AUTH"));
+    }
 }
