@@ -130,9 +130,9 @@ namespace Administracion.Components.Pages.Compras {
             // Adding a product that is already on the list increases its quantity instead of
             // creating a second line. Products are matched by Id only. Example: 2 units already
             // listed plus 3 more leaves a single line with 5.
-            var itemSavePedidoEncontrado = CompraEditable.Productos.FirstOrDefault(x => x.Id == ProductoSeleccionado.Id);
-            if (itemSavePedidoEncontrado != null)
-                itemSavePedidoEncontrado.Cantidad += Cantidad;
+            var productoExistente = CompraEditable.Productos.FirstOrDefault(x => x.Id == ProductoSeleccionado.Id);
+            if (productoExistente != null)
+                productoExistente.Cantidad += Cantidad;
             else {
                 CompraEditable.Productos.Add(new ProductoDto {
                     Id = ProductoSeleccionado.Id,
