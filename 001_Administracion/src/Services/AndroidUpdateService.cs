@@ -48,7 +48,7 @@ public sealed class AndroidUpdateService
             }
 
             var current = Android.App.Application.Context.PackageManager?.GetPackageInfo(Android.App.Application.Context.PackageName!, 0);
-            var currentBuild = (int)Build.VERSION.SdkInt >= 28
+            var currentBuild = Build.VERSION.SdkInt >= BuildVersionCodes.P
                 ? current?.LongVersionCode ?? 0
                 : current?.VersionCode ?? 0;
 

@@ -279,7 +279,7 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
             proveedor.AddMarkupContent(11, "\r\n\r\n    ");
 
             proveedor.OpenComponent<SpinnerProgreso>(12);
-            proveedor.AddComponentParameter(13, "OnCancelar", EventCallback.Factory.Create(this, (Func<Task>)OnCancelarClick));
+            proveedor.AddComponentParameter(13, "OnCancelar", EventCallback.Factory.Create(this, OnCancelarClick));
             // Keeps a reference to the rendered spinner instance. It is updated on each render
             // that recreates the component.
             proveedor.AddComponentReferenceCapture(14, referencia => SpinnerInstance = spinner = (SpinnerProgreso)referencia);
@@ -303,7 +303,7 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
                     barra.AddComponentParameter(26, "Icon", IconoMenu);
                     barra.AddComponentParameter(27, "Color", Color.Inherit);
                     barra.AddComponentParameter(28, "Edge", Edge.Start);
-                    barra.AddComponentParameter(29, "OnClick", EventCallback.Factory.Create<MouseEventArgs>(this, (Action)ToggleDrawer));
+                    barra.AddComponentParameter(29, "OnClick", EventCallback.Factory.Create<MouseEventArgs>(this, ToggleDrawer));
                     barra.CloseComponent();
                     if (IsAndroid)
                     {
@@ -320,7 +320,7 @@ public class MainLayout : Microsoft.AspNetCore.Components.LayoutComponentBase, I
                 layout.AddComponentParameter(35, "Open", _open);
                 // Two-way binding keeps _open in step when the drawer closes itself, for example
                 // on an overlay click.
-                layout.AddComponentParameter(36, "OpenChanged", EventCallback.Factory.Create<bool>(this, (Action<bool>)(valor => _open = valor)));
+                layout.AddComponentParameter(36, "OpenChanged", EventCallback.Factory.Create<bool>(this, valor => _open = valor));
                 layout.AddAttribute(37, "ChildContent", (RenderFragment)(menu =>
                 {
                     menu.OpenComponent<NavMenu>(38);

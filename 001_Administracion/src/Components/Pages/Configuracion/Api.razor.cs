@@ -97,7 +97,7 @@ public class Api : ComponentBase
 
             card.OpenComponent<MudStack>(40);
             card.AddComponentParameter(41, "Row", true);
-            card.AddComponentParameter(42, "Justify", (Justify?)Justify.FlexEnd);
+            card.AddComponentParameter(42, "Justify", Justify.FlexEnd);
             card.AddComponentParameter(43, "Class", "mt-4");
             card.AddAttribute(44, "ChildContent", (RenderFragment)(stack =>
             {

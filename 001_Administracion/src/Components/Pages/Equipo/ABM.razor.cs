@@ -158,7 +158,7 @@ public class ABM : ComponentBase
                 c.AddComponentParameter(4, "ConversionErrorMessage", "Ingresá una fecha válida con formato día/mes/año");
                 // The mask and DateFormat both use dd/MM/yyyy and the es-AR culture, so typed text
                 // and the displayed value parse the same way.
-                c.AddComponentParameter(5, "Mask", (IMask)new DateMask("dd/MM/yyyy", 'y', 'M', 'd'));
+                c.AddComponentParameter(5, "Mask", new DateMask("dd/MM/yyyy", 'y', 'M', 'd'));
                 c.AddComponentParameter(6, "Editable", true);
                 c.AddComponentParameter(7, "ImmediateText", true);
                 c.AddComponentParameter(8, "Culture", CultureInfo.GetCultureInfo("es-AR"));
@@ -194,7 +194,7 @@ public class ABM : ComponentBase
         b.OpenComponent<MudSelect<int>>(10);
         b.AddComponentParameter(11, "Label", "Grupos");
         b.AddComponentParameter(12, "MultiSelection", true);
-        b.AddComponentParameter(13, "SelectedValues", (IEnumerable<int>)Miembro.IdsGrupo);
+        b.AddComponentParameter(13, "SelectedValues", Miembro.IdsGrupo);
         // The selection is copied into a new list, so Miembro never holds the select's own
         // enumerable.
         b.AddComponentParameter(14, "SelectedValuesChanged", EventCallback.Factory.Create<IEnumerable<int>>(this, x => Miembro.IdsGrupo = x.ToList()));
@@ -229,7 +229,7 @@ public class ABM : ComponentBase
         b.AddComponentParameter(3, "Variant", Variant.Outlined);
         b.AddComponentParameter(4, "Lines", 5);
         b.AddComponentParameter(5, "MaxLength", 500);
-        b.AddComponentParameter(6, "Counter", (int?)500);
+        b.AddComponentParameter(6, "Counter", 500);
         b.AddComponentParameter(7, "Value", Miembro.Observaciones);
         b.AddComponentParameter(8, "ValueChanged", EventCallback.Factory.Create<string>(this, v => Miembro.Observaciones = v));
         b.CloseComponent();
@@ -339,7 +339,7 @@ public class ABM : ComponentBase
                 if (!string.IsNullOrWhiteSpace(s.Etiquetas))
                 {
                     p.OpenComponent<MudChip<string>>(15);
-                    p.AddComponentParameter(16, "Size", (Size?)Size.Small);
+                    p.AddComponentParameter(16, "Size", Size.Small);
                     p.AddAttribute(17, "ChildContent", Texto(s.Etiquetas));
                     p.CloseComponent();
                 }
