@@ -27,7 +27,7 @@ public partial class Login : ComponentBase
         if (LoginState.CurrentUser is null && LoginPreferences.ObtenerSesion() is { } recordada)
         {
             LoginState.Login(recordada);
-            // La sesión guardada se valida de nuevo (novedades 1.1.24): si la API ya no la reconoce,
+            // La sesión guardada se valida de nuevo: si la API ya no la reconoce,
             // se olvida aquí y se pide el ingreso, antes de que MainLayout la use.
             if ((await ApiService.ObtenerDashboardAsync(recordada.UserAcc)).CodeReturn == Modelos.Utilidades.CodeReturn.INVALID_CREDENTIALS)
             {

@@ -41,7 +41,7 @@ namespace Administracion.Components.Pages.Utilidades
         private bool DescargandoActualizacion { get; set; } = false;
 
         /// <summary>
-        /// Aviso and Alerta share one colour, and any type not listed falls back to the info style.
+        /// Advertencia and Mantenimiento share one colour, and any type not listed falls back to the info style.
         /// </summary>
         private string GetClase(MensajeSistemaDto mensaje)
         {
