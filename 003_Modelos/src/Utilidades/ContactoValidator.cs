@@ -23,8 +23,8 @@ namespace Modelos.Utilidades
             if (pais == "54" && !numero.StartsWith('9'))
             {
                 // Removes a mobile "15" found at index 2 to 4, after the area code.
-                int areaPrefijo = numero.IndexOf("15", StringComparison.Ordinal);
-                if (areaPrefijo is > 1 and <= 4) numero = numero.Remove(areaPrefijo, 2);
+                int indice15 = numero.IndexOf("15", StringComparison.Ordinal);
+                if (indice15 is > 1 and <= 4) numero = numero.Remove(indice15, 2);
                 // Example: "011 15 1234 5678" becomes "1112345678", then "91112345678", returned
                 // as "5491112345678".
                 numero = "9" + numero;
