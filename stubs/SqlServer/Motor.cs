@@ -695,7 +695,7 @@ sealed class Sesion : IDisposable
     static bool EsRestriccion(List<Tok> d) => d.Count > 0 && d[0].EsAlguna("CONSTRAINT", "PRIMARY", "UNIQUE", "FOREIGN", "CHECK", "INDEX");
 
     /// <summary>Definición de columna T-SQL → SQLite (tipo declarado intacto, texto sin distinguir mayúsculas).</summary>
-    string Columna(List<Tok> d, Ambito a, bool identidadPk, List<string> notas)
+    string Columna(List<Tok> d, Ambito a, bool identidadPk, List<string> identidadesSinPk)
     {
         var nombre = new Tok(TT.Ident, d[0].V, true).Texto();
         int j = 2;
@@ -718,7 +718,7 @@ sealed class Sesion : IDisposable
             if (identidadPk) return $"{nombre} INTEGER PRIMARY KEY AUTOINCREMENT {Lexico.Unir(Traductor.Reescribir(resto, a, 0))}";
             int nn = resto.FindIndex(x => x.Es("NOT"));
             if (nn >= 0 && nn + 1 < resto.Count && resto[nn + 1].Es("NULL")) resto.RemoveRange(nn, 2);
-            notas.Add(d[0].V);
+            identidadesSinPk.Add(d[0].V);
         }
         for (int i = 0; i + 2 < resto.Count; i++)
             if (resto[i].Es("DEFAULT") && resto[i + 1].T == TT.Ident && resto[i + 2].Sim("("))
@@ -755,7 +755,7 @@ sealed class Sesion : IDisposable
         }
         bool identidadPk = identidad != null && (pk == null || (pk.Count == 1 && string.Equals(pk[0], identidad, StringComparison.OrdinalIgnoreCase)));
         var partes = new List<string>();
-        var notas = new List<string>();
+        var identidadesSinPk = new List<string>();
         foreach (var d in defs)
         {
             if (d.Count == 0) continue;
@@ -764,11 +764,11 @@ sealed class Sesion : IDisposable
                 if (d[0].Es("INDEX") || (identidadPk && d.Any(x => x.Es("PRIMARY")))) continue;
                 partes.Add(Lexico.Unir(Traductor.Reescribir(Limpiar(d), a, 0)));
             }
-            else partes.Add(Columna(d, a, identidadPk && string.Equals(d[0].V, identidad, StringComparison.OrdinalIgnoreCase), notas));
+            else partes.Add(Columna(d, a, identidadPk && string.Equals(d[0].V, identidad, StringComparison.OrdinalIgnoreCase), identidadesSinPk));
         }
         var nombre = new Tok(TT.Ident, tabla.V, true).Texto();
         Sql($"CREATE TABLE {nombre} ({string.Join(", ", partes)})");
-        foreach (var col in notas)
+        foreach (var col in identidadesSinPk)
         {
             var cq = new Tok(TT.Ident, col, true).Texto();
             Sql($"CREATE TRIGGER {new Tok(TT.Ident, "_identidad_" + tabla.V, true).Texto()} AFTER INSERT ON {nombre} WHEN NEW.{cq} IS NULL BEGIN " +

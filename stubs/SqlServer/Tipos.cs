@@ -43,8 +43,7 @@ static class Tipos
             var hora = t[10..].TrimStart('T', ' ');
             if (hora.Length == 0) hora = "00:00:00";
             else if (hora.Length == 5) hora += ":00";
-            int punto = hora.IndexOf('.');
-            if (punto >= 0) hora = hora.TrimEnd('0').TrimEnd('.');
+            if (hora.Contains('.')) hora = hora.TrimEnd('0').TrimEnd('.');
             return t[..10] + " " + hora;
         }
         return LeerFecha(t, out var d) ? Fecha(d) : t;
@@ -72,10 +71,9 @@ static class Tipos
     public static object? ParaSqlite(object? v, string? tipo)
     {
         if (v == null || v is DBNull) return null;
-        var cat = Categoria(tipo);
         try
         {
-            switch (cat)
+            switch (Categoria(tipo))
             {
                 case "entero":
                     return v switch
