@@ -25,9 +25,9 @@ Public Class FormAlarma
             End If
 
             For i As Integer = 0 To dtsAdmin.Tables(0).Rows.Count - 1
-                Dim i1 As String = Convert.ToString(dtsAdmin.Tables(0).Rows(i)("Id"))
-                Dim i2 As String = dtsAdmin.Tables(0).Rows(i)("Nombre")
-                dgvtipo.Rows.Add(New Object() {i1, i2})
+                Dim id As String = Convert.ToString(dtsAdmin.Tables(0).Rows(i)("Id"))
+                Dim nombre As String = dtsAdmin.Tables(0).Rows(i)("Nombre")
+                dgvtipo.Rows.Add(New Object() {id, nombre})
                 ' Rows(i) is the row just added because the grid was cleared and users cannot add
                 ' rows.
                 dgvtipo.Rows(i).Cells(2).Value = "Editar"
@@ -55,11 +55,11 @@ Public Class FormAlarma
             End If
 
             For i As Integer = 0 To dtsAdmin.Tables(0).Rows.Count - 1
-                Dim i1 As String = Convert.ToString(dtsAdmin.Tables(0).Rows(i)("Id"))
-                Dim i2 As String = dtsAdmin.Tables(0).Rows(i)("IdTipo")
-                Dim i3 As String = dtsAdmin.Tables(0).Rows(i)("Tipo")
-                Dim i4 As String = dtsAdmin.Tables(0).Rows(i)("Descripcion")
-                dgvalarma.Rows.Add(New Object() {i1, i2, i3, i4})
+                Dim id As String = Convert.ToString(dtsAdmin.Tables(0).Rows(i)("Id"))
+                Dim idTipo As String = dtsAdmin.Tables(0).Rows(i)("IdTipo")
+                Dim tipo As String = dtsAdmin.Tables(0).Rows(i)("Tipo")
+                Dim descripcion As String = dtsAdmin.Tables(0).Rows(i)("Descripcion")
+                dgvalarma.Rows.Add(New Object() {id, idTipo, tipo, descripcion})
                 dgvalarma.Rows(i).Cells(4).Value = "Editar"
             Next
         Catch ex As Exception

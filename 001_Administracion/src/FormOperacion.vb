@@ -51,7 +51,7 @@ Public Class FormOperacion
     Private Sub btnsave_Click(sender As Object, e As EventArgs) Handles btnsave.Click
 
         Dim name As String = txtoperacion.Text
-        Dim printers As Integer = Convert.ToInt32(nudimpresiones.Value)
+        Dim impresiones As Integer = Convert.ToInt32(nudimpresiones.Value)
         Dim sleep As Integer = Convert.ToInt32(nudsleep.Value)
         Dim actived As Integer = IIf(chkactive.Checked = True, 1, 0)
         Dim consult As String = ""
@@ -64,9 +64,9 @@ Public Class FormOperacion
         Try
 
             If actualiza = 1 Then
-                consult = "EXECUTE stp_update_modo_operacion '" + name.Replace("'", "''") + "', " + printers.ToString() + "," + sleep.ToString() + ", " + actived.ToString() + ", " + id.ToString()
+                consult = "EXECUTE stp_update_modo_operacion '" + name.Replace("'", "''") + "', " + impresiones.ToString() + "," + sleep.ToString() + ", " + actived.ToString() + ", " + id.ToString()
             Else
-                consult = "EXECUTE stp_add_modo_operacion '" + name.Replace("'", "''") + "', " + printers.ToString() + ", " + sleep.ToString() + ", " + actived.ToString()
+                consult = "EXECUTE stp_add_modo_operacion '" + name.Replace("'", "''") + "', " + impresiones.ToString() + ", " + sleep.ToString() + ", " + actived.ToString()
             End If
 
             Dim dsModoOperacion As DataSet = conexion.ObtenerFuenteDeDatos(consult)
@@ -97,7 +97,7 @@ Public Class FormOperacion
         ListModoOperacion("")
     End Sub
 
-    Private Sub TextBox1_KeyUp(sender As Object, e As EventArgs) Handles txtbuscar.KeyUp
+    Private Sub txtbuscar_KeyUp(sender As Object, e As EventArgs) Handles txtbuscar.KeyUp
         Dim buscar As String
         buscar = txtbuscar.Text
 

@@ -15,7 +15,7 @@ Public Class frmDispositivo
     Private _encripta As New Encriptar()
     Dim _dataSetUsuario As DataSet
     Dim _casetaID As Integer
-    Private Sub frmDetalleDispositivo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDispositivo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Inicializar()
     End Sub
     Private Sub Inicializar()
@@ -140,16 +140,16 @@ Public Class frmDispositivo
             If dgvLista.Columns(0).Name = "btnEditar" Then Exit Sub
             ''Agergar columna de boton en grid
             'Button
-            Dim _btnEliminar As New DataGridViewButtonColumn
-            dgvLista.Columns.Add(_btnEliminar)
+            Dim _btnEditar As New DataGridViewButtonColumn
+            dgvLista.Columns.Add(_btnEditar)
             ' This changes only where the column is displayed, not its index in Columns.
             dgvLista.Columns(dgvLista.Columns.Count - 1).DisplayIndex = 0
-            _btnEliminar.HeaderText = "Accion"
-            _btnEliminar.Text = "Editar"
-            _btnEliminar.Name = "btnEditar"
-            _btnEliminar.FlatStyle = FlatStyle.Popup
-            _btnEliminar.ToolTipText = "Haz click"
-            _btnEliminar.UseColumnTextForButtonValue = True
+            _btnEditar.HeaderText = "Accion"
+            _btnEditar.Text = "Editar"
+            _btnEditar.Name = "btnEditar"
+            _btnEditar.FlatStyle = FlatStyle.Popup
+            _btnEditar.ToolTipText = "Haz click"
+            _btnEditar.UseColumnTextForButtonValue = True
 
         Catch ex As Exception
 
@@ -353,7 +353,7 @@ Public Class frmDispositivo
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(10)
                     _frmEdicion.NumericSerialSuperior.Value = dgvLista.CurrentCell.Value
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(11)
-                    _frmEdicion.NumericSuperiorInferior.Value = dgvLista.CurrentCell.Value
+                    _frmEdicion.NumericSerialInferior.Value = dgvLista.CurrentCell.Value
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(12)
                     _frmEdicion.NumericVelocidad.Value = dgvLista.CurrentCell.Value
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(13)

@@ -82,7 +82,7 @@ Public Class frmDomicilio
         End Try
     End Sub
 
-    Private Sub LlenarTipoUsuario()
+    Private Sub LlenarMunicipios()
         Try
             ' Only municipalities of the state in the first Carril row are offered. Index 0 is
             ' preselected, so a municipality is set by default.
@@ -288,7 +288,7 @@ Public Class frmDomicilio
     Private Sub frmDomicilio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _edicion = False
         _domicilioID = 0
-        LlenarTipoUsuario()
+        LlenarMunicipios()
         LlenarDatosDomicilio()
     End Sub
 

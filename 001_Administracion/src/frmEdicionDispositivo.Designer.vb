@@ -59,7 +59,7 @@ Partial Class frmEdicionDispositivo
         Me.Label12 = New System.Windows.Forms.Label()
         Me.NumericBarreraPosAbre = New System.Windows.Forms.NumericUpDown()
         Me.NumericBarreraPRE = New System.Windows.Forms.NumericUpDown()
-        Me.NumericSuperiorInferior = New System.Windows.Forms.NumericUpDown()
+        Me.NumericSerialInferior = New System.Windows.Forms.NumericUpDown()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.NumericSerialSuperior = New System.Windows.Forms.NumericUpDown()
         Me.cboActivo = New System.Windows.Forms.ComboBox()
@@ -94,7 +94,7 @@ Partial Class frmEdicionDispositivo
         CType(Me.NumericSemaforoSigue, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericBarreraPosAbre, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericBarreraPRE, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.NumericSuperiorInferior, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumericSerialInferior, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericSerialSuperior, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericSemaforoAlto, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericBarreraPosCierra, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -139,7 +139,7 @@ Partial Class frmEdicionDispositivo
         Me.Panel1.Controls.Add(Me.Label12)
         Me.Panel1.Controls.Add(Me.NumericBarreraPosAbre)
         Me.Panel1.Controls.Add(Me.NumericBarreraPRE)
-        Me.Panel1.Controls.Add(Me.NumericSuperiorInferior)
+        Me.Panel1.Controls.Add(Me.NumericSerialInferior)
         Me.Panel1.Controls.Add(Me.Label7)
         Me.Panel1.Controls.Add(Me.NumericSerialSuperior)
         Me.Panel1.Controls.Add(Me.cboActivo)
@@ -484,14 +484,14 @@ Partial Class frmEdicionDispositivo
         Me.NumericBarreraPRE.Size = New System.Drawing.Size(168, 30)
         Me.NumericBarreraPRE.TabIndex = 12
         '
-        'NumericSuperiorInferior
+        'NumericSerialInferior
         '
-        Me.NumericSuperiorInferior.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NumericSuperiorInferior.Location = New System.Drawing.Point(156, 325)
-        Me.NumericSuperiorInferior.Maximum = New Decimal(New Integer() {100000000, 0, 0, 0})
-        Me.NumericSuperiorInferior.Name = "NumericSuperiorInferior"
-        Me.NumericSuperiorInferior.Size = New System.Drawing.Size(168, 30)
-        Me.NumericSuperiorInferior.TabIndex = 10
+        Me.NumericSerialInferior.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.NumericSerialInferior.Location = New System.Drawing.Point(156, 325)
+        Me.NumericSerialInferior.Maximum = New Decimal(New Integer() {100000000, 0, 0, 0})
+        Me.NumericSerialInferior.Name = "NumericSerialInferior"
+        Me.NumericSerialInferior.Size = New System.Drawing.Size(168, 30)
+        Me.NumericSerialInferior.TabIndex = 10
         '
         'Label7
         '
@@ -742,7 +742,7 @@ Partial Class frmEdicionDispositivo
         CType(Me.NumericSemaforoSigue, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericBarreraPosAbre, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericBarreraPRE, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.NumericSuperiorInferior, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumericSerialInferior, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericSerialSuperior, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericSemaforoAlto, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericBarreraPosCierra, System.ComponentModel.ISupportInitialize).EndInit()
@@ -783,7 +783,7 @@ Partial Class frmEdicionDispositivo
     Public WithEvents txtTCP As TextBox
     Public WithEvents txtDispositivo As TextBox
     Public WithEvents cboActivo As ComboBox
-    Public WithEvents NumericSuperiorInferior As NumericUpDown
+    Public WithEvents NumericSerialInferior As NumericUpDown
     Public WithEvents NumericSerialSuperior As NumericUpDown
     Public WithEvents NumericBarreraPosAbre As NumericUpDown
     Public WithEvents NumericBarreraPRE As NumericUpDown

@@ -171,7 +171,7 @@ Public Class frmEdicionDispositivo
         ' The arguments are positional and must match guadar's parameter order. An empty combo
         ' counts as 0. The last argument is 1 only when editing an existing device.
         frmDispositivo.guadar(txtTCP2.Text, txtAbre.Text, txtCierra.Text, txtPrefijo.Text, txtClaveID.Text, txtPws.Text, _dispositivoID, txtDispositivo.Text, txtSubMarca.Text, txtMarca.Text, _
-        txtIPInterna.Text, txtIPExterna.Text, txtTCP.Text, txtFTP.Text, NumericSuperiorInferior.Value, NumericSerialSuperior.Value, NumericVelocidad.Value, _
+        txtIPInterna.Text, txtIPExterna.Text, txtTCP.Text, txtFTP.Text, NumericSerialInferior.Value, NumericSerialSuperior.Value, NumericVelocidad.Value, _
         IIf(cboActivo.Text = "Activo", 1, 0), txtCatalogo.Text, "", "", NumericBarreraPRE.Value, _
         NumericBarreraPosAbre.Value, NumericBarreraPosCierra.Value, NumericSemaforoAlto.Value, NumericSemaforoSigue.Value, NumericMarquesinaCR.Value, NumericMarquesinaIAV.Value, NumericMarquesinaOperacion.Value, _
         NumericSonidoAlarma.Value, NumericRetardo.Value, IIf(cboIP.Text = "SI", 1, 0), IIf(_dispositivoID > 0, 1, 0))

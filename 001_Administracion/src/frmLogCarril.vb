@@ -52,13 +52,13 @@ Public Class frmLogCarril
             Dim cadenaConsultaOp As String = "select Distinct IsNull(Fecha,'2000-01-01') as Fecha from DetalleAlarma order by Fecha Desc;"
 
             ' Definir recepcion de datos.
-            Dim dsDatosAutorizacionTarjeta As New DataSet
+            Dim dsFechas As New DataSet
 
             ' Asignar datos obtenidos a dataset.
-            dsDatosAutorizacionTarjeta = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
+            dsFechas = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
 
             ' ¿El dataset tiene datos?
-            If Not _conexionDatos.EsFuenteDatosValido(dsDatosAutorizacionTarjeta) Then
+            If Not _conexionDatos.EsFuenteDatosValido(dsFechas) Then
                 Exit Sub
             End If
 
@@ -66,7 +66,7 @@ Public Class frmLogCarril
             ' combo stays empty and nothing triggers a query.
             cboFecha.Items.Add("--Ninguna--")
             ' Mostrar datos.
-            For Each dr As DataRow In dsDatosAutorizacionTarjeta.Tables(0).Rows
+            For Each dr As DataRow In dsFechas.Tables(0).Rows
                 ' Obtener fecha sin hora.
                 Dim fecha As Date = dr("Fecha").ToString.Trim
                 cboFecha.Items.Add(fecha.ToString("yyyy-MM-dd"))
@@ -160,19 +160,19 @@ Public Class frmLogCarril
             Dim cadenaConsultaOp As String = "select Distinct IsNull(FechaOperacion,'2000-01-01') as Fecha from Operacion order by Fecha Desc;"
 
             ' Definir recepcion de datos.
-            Dim dsDatosAutorizacionTarjeta As New DataSet
+            Dim dsFechas As New DataSet
 
             ' Asignar datos obtenidos a dataset.
-            dsDatosAutorizacionTarjeta = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
+            dsFechas = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
 
             ' ¿El dataset tiene datos?
-            If Not _conexionDatos.EsFuenteDatosValido(dsDatosAutorizacionTarjeta) Then
+            If Not _conexionDatos.EsFuenteDatosValido(dsFechas) Then
                 Exit Sub
             End If
 
             cboFechaOperacion.Items.Add("--Ninguna--")
             ' Mostrar fechas disponibles.
-            For Each dr As DataRow In dsDatosAutorizacionTarjeta.Tables(0).Rows
+            For Each dr As DataRow In dsFechas.Tables(0).Rows
                 Dim fecha As Date = dr("Fecha").ToString.Trim
                 cboFechaOperacion.Items.Add(fecha.ToString("yyyy-MM-dd"))
             Next
@@ -222,19 +222,19 @@ Public Class frmLogCarril
             Dim cadenaConsultaOp As String = "select Distinct IsNull(Fecha,'2000-01-01') as Fecha from DetalleTPV order by Fecha Desc;"
 
             ' Definir recepcion de datos.
-            Dim dsDatosAutorizacionTarjeta As New DataSet
+            Dim dsFechas As New DataSet
 
             ' Asignar datos obtenidos a dataset.
-            dsDatosAutorizacionTarjeta = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
+            dsFechas = _conexionDatos.ObtenerFuenteDeDatos(cadenaConsultaOp)
 
             ' ¿El dataset tiene datos?
-            If Not _conexionDatos.EsFuenteDatosValido(dsDatosAutorizacionTarjeta) Then
+            If Not _conexionDatos.EsFuenteDatosValido(dsFechas) Then
                 Exit Sub
             End If
 
             cboFechaTpv.Items.Add("--Ninguna--")
             ' Mostrar fechas disponibles.
-            For Each dr As DataRow In dsDatosAutorizacionTarjeta.Tables(0).Rows
+            For Each dr As DataRow In dsFechas.Tables(0).Rows
                 Dim fecha As Date = dr("Fecha").ToString.Trim
                 cboFechaTpv.Items.Add(fecha.ToString("yyyy-MM-dd"))
             Next

@@ -19,13 +19,13 @@ Public Class frmTecladoFolio
     ''' <summary>
     ''' Keeps the calling frmFolio so the buttons can write into its _objetoTextBox.
     ''' </summary>
-    Public Sub New(ByVal frmTarifa As frmFolio)
+    Public Sub New(ByVal frmFolio As frmFolio)
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
 
         'inicia la referencia al objeto que manda a llamar este formulario
-        Me._frmFolio = frmTarifa
+        Me._frmFolio = frmFolio
 
 
     End Sub

@@ -2,7 +2,7 @@ Namespace Administracion
 Public Class frmTecladoNumerico
 
     Private _incidencia As String
-    Private _esSoloNumeros As Boolean
+    Private _estaActivoShift As Boolean
     Private _esBotonDelete As Boolean
     Private _tipoAcceso As String
     Private _idBitacoraAcceso As Integer = 0
@@ -190,7 +190,7 @@ Public Class frmTecladoNumerico
 
     Private Sub bt_shiftL_Click(sender As Object, e As EventArgs)
 
-        updateButtonsSpecial(Me._esSoloNumeros)
+        updateButtonsSpecial(Me._estaActivoShift)
     End Sub
 
     Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click

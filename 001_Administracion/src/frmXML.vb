@@ -7,7 +7,7 @@ Public Class frmXML
     Dim _ruta As String = My.Settings.RutaConfiguracion
 
     Private Sub frmXML_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim iError As String = ""
+        Dim estatus As String = ""
 
         ' These names must match the grid columns, which come from the file's element names,
         ' because the export reads cells by name.
@@ -23,10 +23,9 @@ Public Class frmXML
         _dat.Columns.Add("ConexionAccessLocal")
         _dat.Columns.Add("ConexionAccessRemoto")
 
-        Dim Casetas As DataSet = New DataSet
-        Casetas = ObtenerXML(iError)
+        ObtenerXML(estatus)
 
-        txtEstatus.Text = iError
+        txtEstatus.Text = estatus
     End Sub
 
     Public Function ObtenerXML(ByRef estatus As String) As DataSet
@@ -87,14 +86,13 @@ Public Class frmXML
                 If _dat.Rows.Count > 0 Then
                     _dat.WriteXml(_ruta)
 
-                    Dim iError As String = ""
-                    Dim Casetas As DataSet = New DataSet
-                    Casetas = ObtenerXML(iError)
+                    Dim estatus As String = ""
+                    Dim configuracion As DataSet = ObtenerXML(estatus)
 
                     ' If the reload failed, ObtenerXML has already shown its message and returned
                     ' Nothing, so this line throws and a second message appears.
-                    dgvExpo.DataSource = Casetas.Tables(0)
-                    txtEstatus.Text = iError
+                    dgvExpo.DataSource = configuracion.Tables(0)
+                    txtEstatus.Text = estatus
                 End If
             End If
         Catch ex As Exception
