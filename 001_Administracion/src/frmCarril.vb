@@ -520,7 +520,7 @@ Public Class frmCarril
     ''' The image path is relative to the current directory. A missing file makes Load throw before
     ''' the data connection is created.
     ''' </summary>
-    Private Sub frmDatosCobro_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCarril_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.PictureTeclado.Image = Drawing.Image.FromFile("../../Resources/teclado.png")
         CargarPlazasDeCobro()
         ' The connection must exist before Inicializar, which runs the first queries.

@@ -33,7 +33,7 @@ Public Class frmIni
         Me.Close()
     End Sub
 
-    Private Sub frmMexico_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmIni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Inicializar()
     End Sub
 

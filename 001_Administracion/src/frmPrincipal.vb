@@ -166,12 +166,12 @@ Public Class frmPrincipal
         frm.ShowDialog()
     End Sub
 
-    Private Sub btnCobro_Click(sender As Object, e As EventArgs) Handles btnModelo.Click
+    Private Sub btnModelo_Click(sender As Object, e As EventArgs) Handles btnModelo.Click
         Dim Frm As New frmModelo
         Frm.ShowDialog()
     End Sub
 
-    Private Sub btnDatosCobro_Click(sender As Object, e As EventArgs) Handles btnDatosCarril.Click
+    Private Sub btnDatosCarril_Click(sender As Object, e As EventArgs) Handles btnDatosCarril.Click
         Dim Frm As New frmCarril(_dataSetUsuario)
         Frm.ShowDialog()
     End Sub
@@ -196,7 +196,7 @@ Public Class frmPrincipal
         Frm.ShowDialog()
     End Sub
 
-    Private Sub btnAforo_Click(sender As Object, e As EventArgs) Handles btnExcentos.Click
+    Private Sub btnExcentos_Click(sender As Object, e As EventArgs) Handles btnExcentos.Click
         Dim Frm As New frmExcento(_dataSetUsuario)
         Frm.ShowDialog()
     End Sub
@@ -222,7 +222,7 @@ Public Class frmPrincipal
         Frm.ShowDialog()
     End Sub
 
-    Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnTXT.Click
+    Private Sub btnTXT_Click(sender As Object, e As EventArgs) Handles btnTXT.Click
         Dim Frm As New frmVisor(Nothing)
         Frm.ShowDialog()
     End Sub
@@ -263,7 +263,7 @@ Public Class frmPrincipal
         frm.ShowDialog()
     End Sub
 
-    Private Sub btnLog_Click_1(sender As Object, e As EventArgs) Handles btnLog.Click
+    Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
         Dim frm As New frmLogCarril
         frm.ShowDialog()
     End Sub

@@ -20,7 +20,7 @@ Public Class frmTurno
         ' Add any initialization after the InitializeComponent() call.
         _dataSetUsuario = datasetUsuario
     End Sub
-    Private Sub frmCajero_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmTurno_Load(sender As Object, e As EventArgs) Handles Me.Load
         Inicializar()
         CargarCaseta()
     End Sub
