@@ -193,7 +193,7 @@ Public Class frmFolio
 
         ' Remembers the box that last got focus. The field is public, so code outside the form can
         ' read it.
-        _objetoTextBox = CType(sender, TextBox)
+        _objetoTextBox = _txtBox
     End Sub
 
     Private Sub PerderFoco(ByVal sender As [Object], ByVal e As System.EventArgs)

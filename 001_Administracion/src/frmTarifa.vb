@@ -908,8 +908,8 @@ Public Class frmTarifa
         Try
             For Each fila As DataRow In dataSetTarifa.Tables(0).Rows
 
-                _tarifa.CasetaID = CInt(fila("CasetaID").ToString)
-                _tarifa.TramoID = CInt(fila("TramoID").ToString)
+                _tarifa.CasetaID = CInt(fila("CasetaID"))
+                _tarifa.TramoID = CInt(fila("TramoID"))
                 _tarifa.TipoPagoID = fila("TipoPagoID").ToString
                 _tarifa.VehiculoID = fila("VehiculoID").ToString
                 _tarifa.Importe = CDec(fila("Importe").ToString)

@@ -30,7 +30,7 @@ Public Class frmUsuario
     Private Sub ObtenerFoco(sender As Object, e As EventArgs)
         Dim txtbox As TextBox = CType(sender, TextBox)
         txtbox.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        _objetoTextBox = CType(sender, TextBox)
+        _objetoTextBox = txtbox
     End Sub
     Private Sub PerderFoco(sender As Object, e As EventArgs)
         Dim txtbox As TextBox = CType(sender, TextBox)
