@@ -73,7 +73,7 @@ Public Class NegocioPruebasTarifa
                 f.cboTipoPago.SelectedValue = "PT941"
                 Clic(f.btnGuardar)
                 Assert.Equal("La tarifa para el tipo pago PT941 ya éxiste en la base de datos.", f.lblEstatus.Text)
-                Assert.Equal(13, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941'")))
+                Assert.Equal(_clases.Length, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941'")))
 
                 ' Edición: se elige la tarifa guardada y se cambia T01A con el teclado numérico.
                 f.cboTipoPagoID.SelectedItem = "PT941-Inactivo"
@@ -88,7 +88,7 @@ Public Class NegocioPruebasTarifa
                 Assert.True(f.PictureTeclado.Enabled)
                 Clic(f.btnGuardar)
                 Assert.Equal("Edición con éxito.", f.lblEstatus.Text)
-                Assert.Equal(13, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941' AND Enproceso=0")))
+                Assert.Equal(_clases.Length, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941' AND Enproceso=0")))
                 Assert.Equal(25D, CDec(Valor("SELECT Importe FROM Tarifa WHERE TipoPagoID='PT941' AND VehiculoID='T01A'")))
             End Using
                  End Sub)
@@ -133,7 +133,7 @@ Public Class NegocioPruebasTarifa
                      Assert.Equal("Alta con éxito.", f.lblEstatus.Text)
                  End Using
                  Dim t As DataTable = Tabla("SELECT VehiculoID, ImporteEjeLigero, ImporteEjePesado, MEE FROM Tarifa WHERE TipoPagoID='PT941'")
-                 Assert.Equal(13, t.Rows.Count)
+                 Assert.Equal(_clases.Length, t.Rows.Count)
                  Dim clase As Func(Of String, DataRow) = Function(v) t.Select("VehiculoID='" & v & "'")(0)
                  Assert.Equal(3D, CDec(clase("T01A")("ImporteEjeLigero")))
                  Assert.Equal(7D, CDec(clase("T05C")("ImporteEjePesado")))

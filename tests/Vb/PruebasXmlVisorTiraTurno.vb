@@ -5,9 +5,9 @@ Imports Administracion
 Imports Negocio
 
 ''' <summary>
-''' Las pantallas que se escribieron para las faltantes (frmVisor, frmTiraCarril, frmDetalleTurno) y frmXML.
+''' Las pantallas frmXML, frmVisor, frmTiraCarril y frmDetalleTurno.
 ''' </summary>
-Public Class PruebasNuevas
+Public Class PruebasXmlVisorTiraTurno
     <Fact>
     Public Sub XmlLeeYExportaConfiguracion()
         ' Configuracion.xml completo (el que se entrega), con la conexión de estas pruebas.
