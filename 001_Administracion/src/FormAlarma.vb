@@ -33,6 +33,7 @@ Public Class FormAlarma
                 dgvtipo.Rows(i).Cells(2).Value = "Editar"
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub txtbuscartipo_KeyUp(sender As Object, e As EventArgs) Handles txtbuscartipo.KeyUp
@@ -63,6 +64,7 @@ Public Class FormAlarma
                 dgvalarma.Rows(i).Cells(4).Value = "Editar"
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub txtbuscaralarma_KeyUp(sender As Object, e As EventArgs) Handles txtbuscaralarma.KeyUp
@@ -114,6 +116,8 @@ Public Class FormAlarma
     Private Sub btncancelalarma_Click(sender As Object, e As EventArgs) Handles btncancelalarma.Click
         txtalarma.Text = ""
         cmbtipo.SelectedIndex = 0
+        updatealarma = 0
+        idupdatealarma = 0
     End Sub
     Private Sub btnsavetipo_Click(sender As Object, e As EventArgs) Handles btnsavetipo.Click
         Dim text As String = txttipo.Text
@@ -136,11 +140,13 @@ Public Class FormAlarma
                 MessageBox.Show(mensaje, "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Edit state is reset so the next save adds a new type.
                 ListTipoAlarma("")
+                ListTipoAlarmas()
                 txttipo.Text = ""
                 updatetipo = 0
                 idupdatetipo = 0
                 txttipo.Select()
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         Else
@@ -228,6 +234,7 @@ Public Class FormAlarma
                     updatealarma = 0
                     idupdatealarma = 0
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 MessageBox.Show("El campo nombre no puede ir vacío", "Advertencia", MessageBoxButtons.OK, MessageBoxIcon.Warning)

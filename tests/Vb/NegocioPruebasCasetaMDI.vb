@@ -187,9 +187,7 @@ Public Class NegocioPruebasCasetaMDI
                 f.txttipo.Text = "Barrera prueba 2" : Clic(f.btnsavetipo)
                 Assert.Equal("Barrera prueba 2", Valor("SELECT Descripcion FROM TipoAlarma WHERE TipoAlarmaID=@tipo", New SqlParameter("@tipo", tipo)))
 
-                ' La lista de tipos del combo se carga al abrir: se vuelve a abrir el formulario.
-                f.Close() : f.Dispose()
-                f = Incrustado(Of FormAlarma)(_mdi.btnalarma)
+                ' El combo de tipos ya trae el tipo guardado.
                 f.cmbtipo.SelectedValue = CInt(tipo) : f.txtalarma.Text = "Barrera no abre"
                 Clic(f.btnsavealarma)
                 Assert.Equal("1", d.Mensajes.Last())
@@ -201,6 +199,13 @@ Public Class NegocioPruebasCasetaMDI
                 ClicCelda(f, "dgvalarma_CellClick", f.dgvalarma, 4, i)
                 f.txtalarma.Text = "Barrera no cierra" : Clic(f.btnsavealarma)
                 Assert.Equal("Barrera no cierra", Valor("SELECT Descripcion FROM Alarma WHERE AlarmaID=@alarma", New SqlParameter("@alarma", alarma)))
+
+                ' Editar y cancelar: lo que sigue se guarda como alarma nueva.
+                ClicCelda(f, "dgvalarma_CellClick", f.dgvalarma, 4, Renglon(f.dgvalarma, 0, alarma))
+                Clic(f.btncancelalarma)
+                f.txtalarma.Text = "Barrera sin luz" : Clic(f.btnsavealarma)
+                Assert.Equal("Barrera no cierra", Valor("SELECT Descripcion FROM Alarma WHERE AlarmaID=@alarma", New SqlParameter("@alarma", alarma)))
+                Assert.Equal(tipo, Valor("SELECT TipoAlarmaID FROM Alarma WHERE Descripcion='Barrera sin luz'").ToString())
 
                 f.txtalarma.Text = "" : Clic(f.btnsavealarma)
                 Assert.Equal("El campo nombre no puede ir vacío", d.Mensajes.Last())
