@@ -28,6 +28,7 @@ Public Class FormCaseta
                 dgvcaseta.Rows(i).Cells(3).Value = "Editar"
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub FormCaseta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -37,6 +38,8 @@ Public Class FormCaseta
     Private Sub btncancel_Click(sender As Object, e As EventArgs) Handles btncancel.Click
         txtcaseta.Text = ""
         chkactive.Checked = False
+        txtCasetaID.Text = ""
+        txtCasetaID.Enabled = True
         txtcaseta.Select()
         update = 0
         id = 0
@@ -44,7 +47,7 @@ Public Class FormCaseta
 
     Private Sub btnsave_Click(sender As Object, e As EventArgs) Handles btnsave.Click
         Dim nombreCaseta As String = txtcaseta.Text
-        Dim casetaid As Integer = txtCasetaID.Text
+        Dim casetaid As Integer = 0
         Dim active As Integer = IIf(chkactive.Checked = True, 1, 0)
         Dim sql As String = ""
 
@@ -57,6 +60,7 @@ Public Class FormCaseta
                     ' CasetaID box.
                     sql = "EXECUTE stp_update_caseta '" & Replace(nombreCaseta, "'", "''") & "', " & active.ToString & ", " & id.ToString
                 Else
+                    casetaid = txtCasetaID.Text
                     sql = "EXECUTE stp_add_caseta " & casetaid & ",'" & Replace(nombreCaseta, "'", "''") & "', " & active.ToString
                 End If
                 Dim save As DataSet = conexion.ObtenerFuenteDeDatos(sql)
@@ -73,6 +77,7 @@ Public Class FormCaseta
             id = 0
             txtcaseta.Text = ""
             txtCasetaID.Text = ""
+            txtCasetaID.Enabled = True
             txtcaseta.Select()
             chkactive.Checked = False
             ListCasetas("")
@@ -116,7 +121,7 @@ Public Class FormCaseta
                     id = linkedID
                     txtCasetaID.Text = id
                     update = 1
-                    ' The number is locked while editing; Nuevo unlocks it.
+                    ' The number is locked while editing; Nuevo, Cancelar and a save unlock it.
                     txtCasetaID.Enabled = False
             End Select
 
