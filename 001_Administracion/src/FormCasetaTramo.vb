@@ -34,6 +34,7 @@ Public Class FormCasetaTramo
                 dgvtramocaseta.Rows(i).Cells(6).Value = "Editar"
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -112,6 +113,7 @@ Public Class FormCasetaTramo
                     ' Returns the form to add mode.
                     update = 0
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 MessageBox.Show("El campo tramo no puede ir vacío", "Advertencia", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -132,9 +134,9 @@ Public Class FormCasetaTramo
         ListTramosNotInCaseta()
 
         chkactive.Checked = False
-        ' On an empty list this throws.
-        cmbcaseta.SelectedIndex = 0
-        cmbtramo.SelectedIndex = 0
+        ' Index 0 is set only when the list has items.
+        If cmbcaseta.Items.Count > 0 Then cmbcaseta.SelectedIndex = 0
+        If cmbtramo.Items.Count > 0 Then cmbtramo.SelectedIndex = 0
         update = 0
     End Sub
 
@@ -200,6 +202,7 @@ Public Class FormCasetaTramo
                         cmbcaseta.DisplayMember = "Value"
                         cmbcaseta.ValueMember = "Key"
                         cmbcaseta.SelectedIndex = 0
+                        ListTramosNotInCaseta()
 
                         ' Then tramo table.
                         Dim tramo_id As String = row.Cells(2).Value
