@@ -6,6 +6,7 @@ Public Class FormDetalleOperacion
     Dim update As Integer = 0
     Dim id As Integer = 0
     Dim _casetaID As Integer = 0
+    Dim cargandoModo As Boolean = False
     Private Sub ListOperacion(text As String, casetaIDD As Integer)
         Try
             Dim query As String = ""
@@ -29,13 +30,13 @@ Public Class FormDetalleOperacion
                 Dim Id_ As String = ds.Tables(0).Rows(i)("Id").ToString()
                 Dim TipoId_ As String = ds.Tables(0).Rows(i)("TipoId").ToString()
                 Dim OperacionId_ As String = ds.Tables(0).Rows(i)("OperacionId").ToString()
-                ' Tipo, Operacion and Estado are converted without ToString; a DBNull throws and
-                ' the empty catch stops the fill, keeping only the rows before it.
-                Dim Tipo_ As String = ds.Tables(0).Rows(i)("Tipo")
-                Dim Operacion As String = ds.Tables(0).Rows(i)("Operacion")
+                ' Tipo, Operacion and Estado are read so that a DBNull gives empty text or 0
+                ' instead of stopping the fill.
+                Dim Tipo_ As String = ds.Tables(0).Rows(i)("Tipo").ToString()
+                Dim Operacion As String = ds.Tables(0).Rows(i)("Operacion").ToString()
                 dgvoperacion.Rows.Add({Id_, TipoId_, OperacionId_, Tipo_, Operacion})
 
-                Dim estado As Integer = ds.Tables(0).Rows(i)("Estado")
+                Dim estado As Integer = If(IsDBNull(ds.Tables(0).Rows(i)("Estado")), 0, CInt(ds.Tables(0).Rows(i)("Estado")))
                 ' Rows(i) is the row just added because the grid was emptied above and users
                 ' cannot add rows.
                 dgvoperacion.Rows(i).Cells(5).Value = IIf(estado = 0, False, True)
@@ -43,6 +44,7 @@ Public Class FormDetalleOperacion
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub btnsave_Click(sender As Object, e As EventArgs) Handles btnsave.Click
@@ -101,7 +103,7 @@ Public Class FormDetalleOperacion
     Private Sub ListPagosNotInOperacion()
         Try
             ' Any failure here, including a SelectedValue that does not parse as an integer, is
-            ' swallowed and cmbtipo keeps its previous list.
+            ' swallowed and cmbtipo is left empty.
             Dim selectedModo As String = Integer.Parse(cmbmodo.SelectedValue)
 
             ' Listas los pagos que no estan en modo de operacion
@@ -112,6 +114,7 @@ Public Class FormDetalleOperacion
             cmbtipo.ValueMember = "Id"
             cmbtipo.DisplayMember = "Nombre"
         Catch ex As Exception
+            cmbtipo.DataSource = Nothing
         End Try
     End Sub
 
@@ -159,6 +162,7 @@ Public Class FormDetalleOperacion
     End Sub
 
     Private Sub cmbmodo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbmodo.SelectedIndexChanged
+        If cargandoModo Then Exit Sub
         ListPagosNotInOperacion()
     End Sub
 
@@ -208,6 +212,7 @@ Public Class FormDetalleOperacion
                         Dim modoColl As New Dictionary(Of String, String)
                         modoColl.Add(modoId, modoName)
                         Dim modoIndx As Integer = 0
+                        cargandoModo = True
                         For i As Integer = 0 To cmbmodo.Items.Count - 1
                             cmbmodo.SelectedIndex = i
                             If cmbmodo.SelectedValue = modoId Then
@@ -220,6 +225,8 @@ Public Class FormDetalleOperacion
                         cmbmodo.DisplayMember = "Value"
                         cmbmodo.ValueMember = "Key"
                         cmbmodo.SelectedIndex = 0
+                        cargandoModo = False
+                        ListPagosNotInOperacion()
 
                         Dim pagoId As String = fila.Cells(1).Value
                         Dim pagoName As String = fila.Cells(3).Value
@@ -241,6 +248,7 @@ Public Class FormDetalleOperacion
                         update = 1
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        cargandoModo = False
                         update = 0
                     End Try
             End Select
