@@ -45,6 +45,7 @@ Public Class FormOperacion
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -142,10 +143,9 @@ Public Class FormOperacion
                 Case 5 'Columna acción
                     id = selected.Cells(0).Value
                     txtoperacion.Text = selected.Cells(1).Value
-                    ' A stored value above 10 copies or 10000 throws here. The outer Catch then
-                    ' leaves actualiza unchanged, so save still adds a new mode.
-                    nudimpresiones.Value = selected.Cells(2).Value
-                    nudsleep.Value = selected.Cells(3).Value
+                    ' A stored value outside a box's range is shown at that box's nearest limit.
+                    nudimpresiones.Value = Math.Min(Math.Max(CDec(selected.Cells(2).Value), nudimpresiones.Minimum), nudimpresiones.Maximum)
+                    nudsleep.Value = Math.Min(Math.Max(CDec(selected.Cells(3).Value), nudsleep.Minimum), nudsleep.Maximum)
                     chkactive.Checked = selected.Cells(4).Value
                     actualiza = 1
             End Select
