@@ -24,12 +24,14 @@ Public Class FormTramo
                 dgvtramo.Rows(i).Cells(2).Value = "Editar"
             Next i
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub btncancel_Click(sender As Object, e As EventArgs) Handles btncancel.Click
         txttramo.Text = ""
+        txtTramoID.Text = ""
+        txtTramoID.Enabled = True
         txttramo.Select()
         actualizar = 0
         id = 0
@@ -70,6 +72,9 @@ Public Class FormTramo
             End Try
             txttramo.Text = ""
             txtTramoID.Text = ""
+            txtTramoID.Enabled = True
+            actualizar = 0
+            id = 0
             txttramo.Select()
             ListTramos("")
         End If

@@ -93,6 +93,11 @@ Public Class NegocioPruebasCasetaMDI
                 ClicCelda(f, "dgvtramo_CellMouseClick", f.dgvtramo, 2, i)
                 f.txttramo.Text = "Tramo Sur-Norte" : Clic(f.btnsave)
                 Assert.Equal("Tramo Sur-Norte", Valor("SELECT Descripcion FROM Tramo WHERE TramoID=801"))
+
+                ' Tras guardar la edición, lo siguiente es un alta.
+                f.txtTramoID.Text = "802" : f.txttramo.Text = "Tramo Este" : Clic(f.btnsave)
+                Assert.Equal("Tramo Sur-Norte", Valor("SELECT Descripcion FROM Tramo WHERE TramoID=801"))
+                Assert.Equal("Tramo Este", Valor("SELECT Descripcion FROM Tramo WHERE TramoID=802"))
             End Using
                  End Sub)
     End Sub
