@@ -149,6 +149,7 @@ Public Class frmCarril
     ''' IVA, TipoTXT and the later columns are read by name.
     ''' </summary>
     Sub LlenarDesdeGrid()
+        If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim numbRow As Integer = dgvLista.CurrentCell.RowIndex
         If numbRow < 0 Then Exit Sub
         ' Moving CurrentCell across the row changes the grid's selection on each step. The row
@@ -378,7 +379,10 @@ Public Class frmCarril
 
             End If
 
-            If Not String.IsNullOrEmpty(mensaje) Then Exit Sub
+            If Not String.IsNullOrEmpty(mensaje) Then
+                MessageBox.Show(mensaje, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
             Dim color_label As Color
             ' CInt throws on non-numeric text. The outer Catch then shows the message in
             ' txtEstatus.
@@ -838,11 +842,12 @@ Public Class frmCarril
         dtCarriles = _datos.ObtenerFuenteDeDatos(sql_String)
 
 
-        Dim frmFiltro As New frmFiltroCarril(dtCarriles, dtCasetas)
-        frmFiltro.ShowDialog()
+        Using frmFiltro As New frmFiltroCarril(dtCarriles, dtCasetas)
+            frmFiltro.ShowDialog()
 
-        If String.IsNullOrEmpty(frmFiltro._filtro) Then Exit Sub
-        FiltraCarriles(frmFiltro._filtro)
+            If String.IsNullOrEmpty(frmFiltro._filtro) Then Exit Sub
+            FiltraCarriles(frmFiltro._filtro)
+        End Using
 
     End Sub
 
