@@ -266,6 +266,7 @@ Public Class frmConsultaTarifas
         ' With no periods listed, none can be activated, so the screen is allowed to close.
         If dgvLista.Rows.Count <= 0 Then
             Me.Close()
+            Return
         End If
 
         ' The screen stays open until one period is active.
