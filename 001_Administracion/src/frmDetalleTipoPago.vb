@@ -54,7 +54,7 @@ Public Class frmDetalleTipoPago
             ' FindString matches the start of the item text, which is the TipoPagoID. If nothing
             ' is found, no payment type is preselected.
             Dim index As Integer = lstTipoPago.FindString("NOR")
-            If index <= 0 Then
+            If index < 0 Then
                 Return
             End If
             ' Selecting fires SelectedIndexChanged, which loads the checks and the grid for this
@@ -176,12 +176,14 @@ Public Class frmDetalleTipoPago
             _fuenteDatos = _datos.ObtenerFuenteDeDatos(_consulta)
             ' Existing links are deleted before the checked ones are inserted, so the stored set
             ' is replaced rather than merged.
+            _excepcion = Nothing
             If _fuenteDatos.Tables.Item(0).Rows.Count > 0 Then
                 'Primero lo borramos
                 _excepcion = _datos.EliminarDatosPagoDetalle(pagoID)
             End If
             For Each item In lstVihiculo.CheckedItems
-                _excepcion = _datos.GuardarDatosPagoDetalle(_casetaID, pagoID, item.ToString.Substring(0, item.ToString.IndexOf("-")))
+                Dim errorGuardar As Exception = _datos.GuardarDatosPagoDetalle(_casetaID, pagoID, item.ToString.Substring(0, item.ToString.IndexOf("-")))
+                If _excepcion Is Nothing Then _excepcion = errorGuardar
             Next
             Dim colorMensaje As Color
             If _excepcion Is Nothing Then

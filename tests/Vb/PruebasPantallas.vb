@@ -114,9 +114,7 @@ Public Class PruebasPantallas
         EnUI(Sub()
                  Dim f As New frmDetalleTipoPago()
                  f.Show()
-                 Clic(f.btnGuardar)
-                 Assert.Equal("Debe seleccionar un tipo de pago.", f.txtEstatus.Text)
-                 f.lstTipoPago.SelectedIndex = 0
+                 ' NOR, el primero de la lista, llega elegido con sus vehículos marcados.
                  Assert.Equal({"T01A"}, f.lstVihiculo.CheckedItems.Cast(Of Object).Select(Function(x) x.ToString().Split("-"c)(0)))
                  f.lstVihiculo.SetItemChecked(0, False)
                  Clic(f.btnGuardar)
