@@ -279,8 +279,9 @@ Public Class frmDispositivo
         ' Para ver si un botón se ha hecho clic'
         If dgvLista Is Nothing Then Exit Sub
         If dgvLista.RowCount <= 0 Then Exit Sub
-        ' Row-header clicks have a negative column index and are ignored.
+        ' Header clicks have a negative row or column index and are ignored.
         If e.ColumnIndex < 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
         Dim _tagProcesos As String = dgvLista.Columns(e.ColumnIndex).Name
 
         If _tagProcesos = "btnEditar" Then ObtenerFilaGrid(_tagProcesos)
@@ -321,29 +322,29 @@ Public Class frmDispositivo
                     ' Value instead throw on DBNull, and the catch below reports it without
                     ' opening the editor.
                     Dim _valor As String = dgvLista.CurrentCell.Value.ToString()
-                    ' Decryption only happens for user 1 on a device named REPLICADOR with brand
-                    ' MYSQL, both compared case-sensitively. Any other user or device gets the
+                    ' Decryption happens for brand MYSQL, compared case-insensitively as on save,
+                    ' and for the IP fields only for user 1. Any other brand gets the
                     ' stored text as it is.
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _usuarioID = 1 And _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtIPInterna.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtIPInterna.Text = _valor
                     End If
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(7)
                     _valor = dgvLista.CurrentCell.Value.ToString()
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _usuarioID = 1 And _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtIPExterna.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtIPExterna.Text = _valor
                     End If
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _usuarioID = 1 And _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtIPExterna.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtIPExterna.Text = _valor
                     End If
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells(8)
                     _valor = dgvLista.CurrentCell.Value.ToString()
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtTCP.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtTCP.Text = _valor
@@ -386,7 +387,7 @@ Public Class frmDispositivo
                     _frmEdicion.lblUsuarioID.Text = lblUsuarioID.Text
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells("Catalogo")
                     _valor = dgvLista.CurrentCell.Value
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtCatalogo.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtCatalogo.Text = _valor
@@ -395,7 +396,7 @@ Public Class frmDispositivo
 
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells("ClaveID")
                     _valor = dgvLista.CurrentCell.Value
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtClaveID.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtClaveID.Text = _valor
@@ -403,7 +404,7 @@ Public Class frmDispositivo
                     _valor = String.Empty
                     dgvLista.CurrentCell = dgvLista.Rows(indice).Cells("Password")
                     _valor = dgvLista.CurrentCell.Value
-                    If _usuarioID = 1 And _frmEdicion.txtDispositivo.Text = "REPLICADOR" And _frmEdicion.txtMarca.Text = "MYSQL" Then
+                    If _frmEdicion.txtMarca.Text.ToUpper() = "MYSQL" Then
                         If Not String.IsNullOrEmpty(_valor) Then _frmEdicion.txtPws.Text = _encripta.DesEncriptrar(_valor)
                     Else
                         _frmEdicion.txtPws.Text = _valor
