@@ -45,7 +45,7 @@ Public Class frmDomicilio
         With openFD
 
             .Title = "Selecciona un archivo."
-            .Filter = "Ficheros (*.PDF)|*.JPG|Todos los ficheros (*.*)|*.*"
+            .Filter = "Ficheros (*.PDF)|*.PDF|Todos los ficheros (*.*)|*.*"
             .Multiselect = False
             .CheckFileExists = False
             If .ShowDialog() = DialogResult.OK Then
