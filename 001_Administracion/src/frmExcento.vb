@@ -35,7 +35,7 @@ Public Class frmExcento
 
             Dim dsExcentos As New DataSet
             ' IsNull defaults keep DBNull out of stored rows, because the save loop calls ToString
-            ' and Convert.ToBoolean on every cell, and Convert.ToBoolean throws on DBNull.
+            ' and Convert.ToBoolean on every cell; a new row left without EsActivo saves as inactive.
             Dim cmdSelect As String = "select ExcentoID,IsNull(Dependencia,'NoAsigando') as Dependencia,IsNull(Imagen,'') As Imagen,IsNull(EsActivo,0) As EsActivo From Excentos order by ExcentoID "
             dsExcentos = _datos.ObtenerFuenteDeDatos(cmdSelect)
             dvLista.Table = dsExcentos.Tables(0)
@@ -111,6 +111,10 @@ Public Class frmExcento
         Dim cmdMaximo As String
         cmdMaximo = "select CasetaID from Caseta where EsActivo=1;"
         Dim ex As Exception = _datos.Maximo(cmdMaximo, CasetaId)
+        If Not ex Is Nothing Then
+            txtEstatus.Text = ex.Message
+            Exit Sub
+        End If
         ' CasetaId stays 0 unless the active booth query returns a positive id, and then no row is
         ' written.
         If Not CasetaId > 0 Then
@@ -141,7 +145,7 @@ Public Class frmExcento
                 ex = _datos.GuardarExcento(CasetaId, fila.Cells("ExcentoID").Value.ToString.Trim, _
                                            fila.Cells("Dependencia").Value.ToString.Trim _
                                               , fila.Cells("Imagen").Value.ToString.Trim _
-                                                , Convert.ToBoolean(fila.Cells("EsActivo").Value), bEdicion)
+                                                , Not IsDBNull(fila.Cells("EsActivo").Value) AndAlso Convert.ToBoolean(fila.Cells("EsActivo").Value), bEdicion)
 
 
                 If Not ex Is Nothing Then
