@@ -44,17 +44,17 @@ Public Class frmFiltroCarril
 
         If (cboCarrilID.Items.Count > 0) Then
 
-            cboCarrilID.SelectedIndex = 0
+            cboCarrilID.SelectedIndex = -1
         End If
         If (cboCasetaID.Items.Count > 0) Then
 
-            cboCasetaID.SelectedIndex = 0
+            cboCasetaID.SelectedIndex = -1
         End If
 
 
-        ' Index 0 is "SI" from the designer's item list. This runs before _cargado, so it sets no
-        ' filter.
-        cboActivo.SelectedIndex = 0
+        ' No item is preselected, so choosing "SI" or any other entry raises a change. This runs
+        ' before _cargado, so it sets no filter.
+        cboActivo.SelectedIndex = -1
         ' Load sets SelectedIndex on every combo, which raises SelectedValueChanged. The handlers
         ' ignore events until this flag is set, so the dialog does not close itself while filling.
         _cargado = True
