@@ -210,6 +210,7 @@ Public Class frmFolio
         If dgvLista.Rows.Count > 0 Then
 
             dgvLista.Rows(0).Selected = True
+            dgvLista.CurrentCell = dgvLista.Rows(0).Cells("Consecutivo")
             LlenarDesdeGrid()
             HabilitarCajas(False)
         End If
@@ -233,7 +234,7 @@ Public Class frmFolio
         ElseIf String.IsNullOrEmpty(sentido) Then
 
             _mensaje = "Campo sentido está vacío."
-            Me.txtSecuencial.Focus()
+            Me.txtSentido.Focus()
         End If
 
         ' Validar el Mensaje
@@ -245,7 +246,16 @@ Public Class frmFolio
 
         ' Both boxes allow at most 6 characters, so the largest value is 999999, which fits in an
         ' Integer. A returned Nothing means success; otherwise the exception's message is shown.
-        _excepcion = _datos.InicializarFolio(_consecutivo, CInt(folio), CInt(secuencial), _operacionID, sentido)
+        Dim folioNumero As Integer
+        Dim secuencialNumero As Integer
+        Try
+            folioNumero = CInt(folio)
+            secuencialNumero = CInt(secuencial)
+        Catch ex As InvalidCastException
+            MessageBox.Show("Campo Folio o Secuencial no es numérico.", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End Try
+        _excepcion = _datos.InicializarFolio(_consecutivo, folioNumero, secuencialNumero, _operacionID, sentido)
 
         _mensaje = "Alta con Éxito."
         If Not _excepcion Is Nothing Then
@@ -260,6 +270,8 @@ Public Class frmFolio
 
         ' Mostrar y Resultado de la Operacion
         Me.txtEstatus.Text = _mensaje
+
+        ObtenerCatalogoFolio()
 
         ' The boxes stay locked until another row is picked in the grid.
         HabilitarCajas(False)

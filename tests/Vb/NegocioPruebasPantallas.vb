@@ -126,9 +126,15 @@ Public Class NegocioPruebasPantallas
                      Assert.Equal("Campo Secuencial está vacío.", d.Mensajes.Last())
                      Assert.Equal(120, Numero("SELECT Folio FROM Folio WHERE Consecutivo=@Consecutivo", New SqlParameter("@Consecutivo", consecutivo)))
 
+                     f.txtSecuencial.Text = "3x"
+                     Clic(f.btnGuardar)
+                     Assert.Equal("Campo Folio o Secuencial no es numérico.", d.Mensajes.Last())
+
                      f.txtSecuencial.Text = "3"
                      Clic(f.btnGuardar)
                      Assert.Equal("Alta con Éxito.", f.txtEstatus.Text)
+                     ClicFila(f, f.dgvLista, fila)
+                     Assert.Equal("50", f.txtFolio.Text)
                      Dim r As DataRow = Tabla("SELECT * FROM Folio WHERE Consecutivo=@Consecutivo", New SqlParameter("@Consecutivo", consecutivo)).Rows(0)
                      Assert.Equal(50, Convert.ToInt32(r("Folio")))
                      Assert.Equal(3, Convert.ToInt32(r("Secuencial")))
