@@ -119,7 +119,7 @@ CREATE TABLE Carril (
 GO
 -- Configuración de cada carril (frmIni): Id y las columnas en el orden de GuardarPlaza.
 CREATE TABLE Plazas (
-    Id int NOT NULL PRIMARY KEY,
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     CasetaID int NOT NULL DEFAULT 0,
     Carril int NOT NULL DEFAULT 0,
     Cuerpo varchar(200) NOT NULL DEFAULT '',

@@ -151,12 +151,13 @@ Public Class frmIni
     End Sub
 
     ''' <summary>
-    ''' Cancel only locks the view again, and values already changed stay in the grid until the next
-    ''' reload. Deletion stays off anyway because the grid has AllowUserToDeleteRows set to False.
+    ''' Cancel locks the view again and discards the values changed since the last load.
+    ''' Deletion stays off anyway because the grid has AllowUserToDeleteRows set to False.
     ''' </summary>
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         'Descripcion: permite cancelar la edición
         'Fecha: 30-mzo-2017
+        If dvLista.Table IsNot Nothing Then dvLista.Table.RejectChanges()
         dvLista.AllowNew = False
         dvLista.AllowEdit = False
         dvLista.AllowDelete = True
@@ -192,13 +193,13 @@ Public Class frmIni
                         edicion = False
                     End If
 
-                    'Solo se guardan las filas cuyo Id sea mayor a cero
-                    If row.Cells("Id").Value > 0 Then
+                    'Se guardan las altas y las filas cuyo Id sea mayor a cero
+                    If Not edicion OrElse row.Cells("Id").Value > 0 Then
                         ' Arguments are positional and must follow GuardarPlaza's parameter order.
                         ' A null integer cell makes Convert.ToInt32 throw, which ends the loop in
                         ' the Catch below. Checkbox cells holding True or False arrive as 1 or 0,
                         ' and null text cells become "" through ToString.
-                        excepcion = _datos.GuardarPlaza(Convert.ToInt32(row.Cells("Id").Value),
+                        excepcion = _datos.GuardarPlaza(If(edicion, Convert.ToInt32(row.Cells("Id").Value), 0),
                                                                    Convert.ToInt32(row.Cells("CasetaID").Value),
                                                                    Convert.ToInt32(row.Cells("Carril").Value),
                                                                    row.Cells("Cuerpo").Value.ToString.Trim,

@@ -163,6 +163,23 @@ Public Class NegocioPruebasPantallas
                      Assert.Equal(1, Convert.ToInt32(r("MostrarAforo")))
                      Assert.Equal(0, Numero("SELECT TiempoPago FROM Plazas WHERE Id=962"))
                      Assert.Empty(d.Mensajes)
+
+                     ' Cancelar descarta lo editado; una plaza nueva (sin Id) se da de alta.
+                     Clic(f.btnCancelar)
+                     Clic(f.btnEditar)
+                     f.dvLista(0)("TiempoPago") = 99 : f.dvLista(0).EndEdit()
+                     Clic(f.btnCancelar)
+                     Assert.Equal(45, Convert.ToInt32(f.dvLista(0)("TiempoPago")))
+                     Clic(f.btnNuevo)
+                     Dim nueva As DataRowView = f.dvLista.AddNew()
+                     For Each c As DataColumn In f.dvLista.Table.Columns
+                         If c.ColumnName <> "Id" Then nueva(c.ColumnName) = If(c.DataType Is GetType(String), CObj(""), CObj(0))
+                     Next
+                     nueva("CasetaID") = 961 : nueva("Carril") = 3 : nueva.EndEdit()
+                     Clic(f.btnGuardar)
+                     Assert.Equal(" Proceso con éxito.", f.txtEstatus.Text)
+                     Assert.Equal(45, Numero("SELECT TiempoPago FROM Plazas WHERE Id=961"))
+                     Assert.Equal(961, Numero("SELECT CasetaID FROM Plazas WHERE Carril=3"))
                  End Using
              End Sub)
     End Sub

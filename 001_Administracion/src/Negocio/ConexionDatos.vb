@@ -323,7 +323,7 @@ Namespace Negocio
 
         ''' <summary>
         ''' Una fila de Plazas: los 96 valores en el orden de _columnasPlaza (Id primero) y al final
-        ''' edicion (True actualiza la fila con ese Id, False la da de alta).
+        ''' edicion (True actualiza la fila con ese Id, False la da de alta y la base le asigna su Id).
         ''' </summary>
         Public Function GuardarPlaza(ParamArray valores() As Object) As Exception
             Try
@@ -333,7 +333,8 @@ Namespace Negocio
                 Dim edicion As Boolean = CBool(valores(valores.Length - 1))
                 Dim columnas As String() = _columnasPlaza.Skip(1).ToArray()
                 Dim datos As Object() = valores.Skip(1).Take(columnas.Length).ToArray()
-                Return Guardar("Plazas", edicion, {"Id"}, {valores(0)}, columnas, datos)
+                If edicion Then Return Guardar("Plazas", True, {"Id"}, {valores(0)}, columnas, datos)
+                Return Guardar("Plazas", False, {}, {}, columnas, datos)
             Catch ex As Exception
                 Return ex
             End Try
