@@ -122,17 +122,14 @@ Public Class frmLogCarril
 
     ''' <summary>
     ''' Returns the value Maximo leaves in cantidadFilas, or 0 if it never sets it; the Long is
-    ''' narrowed to Integer on the return, outside the Try.
+    ''' narrowed to Integer on the return. A failure of Maximo is thrown to the caller, which shows it.
     ''' </summary>
     Private Function ContabilizarFilas(ByVal consulta As String) As Integer
         ' Variables locales
         Dim cantidadFilas As Long = 0
         ' Contabilizar las transacciones.
-        Try
-            Dim exc As Exception = _conexionDatos.Maximo(consulta, cantidadFilas)
-        Catch ex As Exception
-            Return cantidadFilas
-        End Try
+        Dim exc As Exception = _conexionDatos.Maximo(consulta, cantidadFilas)
+        If exc IsNot Nothing Then Throw exc
         Return cantidadFilas
     End Function
 
@@ -278,21 +275,21 @@ Public Class frmLogCarril
     End Sub
 
     Private Sub CargarDetallePre()
-        ' Value.Date drops the time, so both ends are midnight and the end day counts only up to
-        ' 00:00; picking the same day twice matches only rows stamped exactly at midnight.
+        ' Value.Date drops the time, so the range runs from midnight of the start day up to, but
+        ' not including, midnight after the end day.
         Dim Desde As String = dtpFechaInicioPreclasificado.Value.Date.ToString("yyyy-MM-dd HH:mm:ss.0000000")
-        Dim Hasta As String = dtpFechaFinPreclasificado.Value.Date.ToString("yyyy-MM-dd HH:mm:ss.0000000")
-        ' This conversion runs before the Try, so text that is not a whole number throws out of
-        ' the method instead of showing the warning box.
-        Dim registros As Integer = txtFilasPre.Text
+        Dim Hasta As String = dtpFechaFinPreclasificado.Value.Date.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss.0000000")
 
         Try
+            ' This conversion runs inside the Try, so text that is not a whole number shows the
+            ' warning box.
+            Dim registros As Integer = txtFilasPre.Text
             If Desde = "" Then
                 Exit Sub
             End If
             ' With no order by, which rows TOP keeps is left to the server.
             Dim SQL As String = "select top (" & registros & ") * from DetectadosPRELog " &
-                      "where FechaDeteccionECT between '" & Desde & "' and '" & Hasta & "';"
+                      "where FechaDeteccionECT >= '" & Desde & "' and FechaDeteccionECT < '" & Hasta & "';"
 
 
             Dim data = New DataSet
@@ -319,15 +316,15 @@ Public Class frmLogCarril
         ' Same midnight-to-midnight range as Preclasificado, but without fractional seconds in the
         ' text.
         Dim Desde As String = dtpFechaInicioTelepeaje.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        Dim Hasta As String = dtpFechaFinTelepeaje.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        ' Converted before the Try; non-numeric text escapes the method unhandled.
-        Dim registros As Integer = txtTelepeaje.Text
+        Dim Hasta As String = dtpFechaFinTelepeaje.Value.Date.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss")
         Try
+            ' Converted inside the Try; non-numeric text shows the warning box.
+            Dim registros As Integer = txtTelepeaje.Text
             If Desde = "" Then
                 Exit Sub
             End If
             Dim SQL As String = "select top (" & registros & ") * from LecturasHistorial " &
-                      "where FechaProceso between '" & Desde & "' and '" & Hasta & "';"
+                      "where FechaProceso >= '" & Desde & "' and FechaProceso < '" & Hasta & "';"
 
 
             Dim data = New DataSet
@@ -351,15 +348,15 @@ Public Class frmLogCarril
 
     Private Sub cargarDetalleTag()
         Dim Desde As String = dtpFechaInicioTag.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        Dim Hasta As String = dtpFechaFinTag.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        ' Converted before the Try; non-numeric text escapes the method unhandled.
-        Dim registros As Integer = txtTag.Text
+        Dim Hasta As String = dtpFechaFinTag.Value.Date.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss")
         Try
+            ' Converted inside the Try; non-numeric text shows the warning box.
+            Dim registros As Integer = txtTag.Text
             If Desde = "" Then
                 Exit Sub
             End If
             Dim SQL As String = "select top (" & registros & ") * from DetectadosTelepeaje " &
-                      "where Fecha between '" & Desde & "' and '" & Hasta & "';"
+                      "where Fecha >= '" & Desde & "' and Fecha < '" & Hasta & "';"
 
 
             Dim data = New DataSet
@@ -382,16 +379,16 @@ Public Class frmLogCarril
 
     Private Sub CargarDetalleNavegacion()
         Dim Desde As String = dtpFechaInicioNavegacion.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        Dim Hasta As String = dtpFechaFinNavegacion.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        ' Converted before the Try; non-numeric text escapes the method unhandled.
-        Dim registros As Integer = txtNavegacion.Text
+        Dim Hasta As String = dtpFechaFinNavegacion.Value.Date.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss")
         Try
+            ' Converted inside the Try; non-numeric text shows the warning box.
+            Dim registros As Integer = txtNavegacion.Text
             If Desde = "" Then
                 Exit Sub
             End If
             ' Reads the same Log table GuardarLog writes to.
             Dim SQL As String = "select top (" & registros & ") * from Log " &
-                      "where Fecha between '" & Desde & "' and '" & Hasta & "';"
+                      "where Fecha >= '" & Desde & "' and Fecha < '" & Hasta & "';"
 
 
             Dim data = New DataSet
@@ -415,15 +412,15 @@ Public Class frmLogCarril
 
     Private Sub CargarArchivo()
         Dim Desde As String = dtpFechaInicioArchivos.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        Dim Hasta As String = dtpFechaFinArchivos.Value.Date.ToString("yyyy-MM-dd HH:mm:ss")
-        ' Converted before the Try; non-numeric text escapes the method unhandled.
-        Dim registros As Integer = txtArchivo.Text
+        Dim Hasta As String = dtpFechaFinArchivos.Value.Date.AddDays(1).ToString("yyyy-MM-dd HH:mm:ss")
         Try
+            ' Converted inside the Try; non-numeric text shows the warning box.
+            Dim registros As Integer = txtArchivo.Text
             If Desde = "" Then
                 Exit Sub
             End If
             Dim SQL As String = "select top (" & registros & ") * from HistorialArchivos " &
-                      "where Fecha between '" & Desde & "' and '" & Hasta & "';"
+                      "where Fecha >= '" & Desde & "' and Fecha < '" & Hasta & "';"
 
 
             Dim data = New DataSet

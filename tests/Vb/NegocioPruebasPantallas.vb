@@ -206,7 +206,7 @@ Public Class NegocioPruebasPantallas
                      Clic(f.btnConsultarNavegacion)
                      Assert.Equal("edición de Turno", f.dgvNavegacion.Rows(0).Cells("Observacion").Value)
 
-                     f.dtpFechaInicioPreclasificado.Value = New Date(2026, 3, 10) : f.dtpFechaFinPreclasificado.Value = New Date(2026, 3, 11)
+                     f.dtpFechaInicioPreclasificado.Value = New Date(2026, 3, 10) : f.dtpFechaFinPreclasificado.Value = New Date(2026, 3, 10)
                      Clic(f.btnConsultarPreclasificado)
                      Assert.Equal("TAG1", f.dgvPre.Rows(0).Cells("Tag").Value)
                  End Using
