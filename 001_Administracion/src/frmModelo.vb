@@ -173,8 +173,7 @@ Public Class frmModelo
 
     End Sub
     ''' <summary>
-    ''' chkSolicitarDatos and txtTitulacionAlterna are not reset here, so they keep the last loaded
-    ''' row's values.
+    ''' chkSolicitarDatos and txtTitulacionAlterna are reset here along with the other boxes.
     ''' </summary>
     Private Sub LimpiarCaja(limpiar As String)
         txtConsecutivo.Text = limpiar
@@ -183,6 +182,8 @@ Public Class frmModelo
         chkImprime.Checked = False
         txtTicket.Text = limpiar
         txtTitulacion.Text = limpiar
+        txtTitulacionAlterna.Text = limpiar
+        chkSolicitarDatos.Checked = False
         txtEstatus.Text = ""
     End Sub
     ''' <summary>
@@ -363,6 +364,10 @@ Public Class frmModelo
                         "Where CasetaID=" & _casetaID & " And ConsecutivoID=" & txtConsecutivo.Text
 
             _excepcion = _datos.Actualizar(_consulta)
+            If _excepcion IsNot Nothing Then
+                txtEstatus.Text = _excepcion.Message
+                txtEstatus.ForeColor = Color.Coral
+            End If
 
         End If
 
