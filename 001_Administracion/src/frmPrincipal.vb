@@ -159,46 +159,55 @@ Public Class frmPrincipal
     Private Sub btnUsuario_Click(sender As Object, e As EventArgs) Handles btnUsuario.Click
         Dim frm As New frmUsuario(_dataSetUsuario)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnTurno_Click(sender As Object, e As EventArgs) Handles btnTurno.Click
         Dim frm As New frmTurno(_dataSetUsuario)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnModelo_Click(sender As Object, e As EventArgs) Handles btnModelo.Click
         Dim Frm As New frmModelo
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnDatosCarril_Click(sender As Object, e As EventArgs) Handles btnDatosCarril.Click
         Dim Frm As New frmCarril(_dataSetUsuario)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnTipoPago_Click(sender As Object, e As EventArgs) Handles btnTipoPago.Click
         Dim Frm As New frmTipoPago
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnDetallePago_Click(sender As Object, e As EventArgs) Handles btnDetallePago.Click
         Dim frm As New frmDetalleTipoPago
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnDetalleTurno_Click(sender As Object, e As EventArgs) Handles btnTurnoDetalle.Click
         Dim frm As New frmDetalleTurno
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnTarifa_Click(sender As Object, e As EventArgs) Handles btnTarifa.Click
         Dim Frm As New frmTarifa
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnExcentos_Click(sender As Object, e As EventArgs) Handles btnExcentos.Click
         Dim Frm As New frmExcento(_dataSetUsuario)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnDispositivo_Click(sender As Object, e As EventArgs) Handles btnDispositivo.Click
@@ -210,27 +219,32 @@ Public Class frmPrincipal
         Dim frm As New frmDispositivo()
         frm.lblUsuarioID.Text = CStr(iUsuarioTipoID)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnFolio_Click(sender As Object, e As EventArgs) Handles btnFolio.Click
         Dim frm As New frmFolio()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnTiraCarril_Click(sender As Object, e As EventArgs) Handles btnTiraCarril.Click
         Dim Frm As New frmTiraCarril
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnTXT_Click(sender As Object, e As EventArgs) Handles btnTXT.Click
         Dim Frm As New frmVisor(Nothing)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
 
     Private Sub btnInicializar_Click(sender As Object, e As EventArgs) Handles btnInicializar.Click
         Dim frm As New frmReset
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 
@@ -251,26 +265,31 @@ Public Class frmPrincipal
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim frm As New CasetaMDI
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnReenvio_Click(sender As Object, e As EventArgs) Handles btnReenvio.Click
         Dim frm As New frmReenvioTransacciones
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnINI_Click(sender As Object, e As EventArgs) Handles btnINI.Click
         Dim frm As New frmIni
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
         Dim frm As New frmLogCarril
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim frm As New frmXML
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 End Class
 End Namespace
