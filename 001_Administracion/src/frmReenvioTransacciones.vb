@@ -185,6 +185,7 @@ Public Class frmReenvioTransacciones
 
             ' Validar la fuente de datos
             If Not _datos.EsFuenteDatosValido(tmpSet) Then
+                dgvAforo.DataSource = Nothing
                 Exit Sub
             End If
 
