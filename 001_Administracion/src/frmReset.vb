@@ -65,6 +65,10 @@ Public Class frmReset
     End Sub
 
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
+        If MessageBox.Show("¿Está seguro que desea inicializar la base de datos? Se borrarán todos los datos de operación.", "Atención", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
+            Return
+        End If
+
         InicializarBase()
 
         ' The form closes whether or not the reset succeeded.
@@ -165,6 +169,7 @@ Public Class frmReset
 
         ' txtEstatus starts hidden, so it is shown here on both outcomes.
         If ex IsNot Nothing Then
+            _datos.Actualizar("ALTER DATABASE [Peaje_PELDARIA] SET MULTI_USER")
             txtEstatus.Text = ex.Message
             txtEstatus.Visible = True
             txtEstatus.BackColor = Color.Red

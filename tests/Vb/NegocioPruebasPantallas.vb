@@ -267,6 +267,11 @@ Public Class NegocioPruebasPantallas
                      Clic(f.bntArreglar)
                      Assert.Equal("Base arreglada con éxito", f.txtEstatus.Text)
 
+                     d.Respuesta = DialogResult.No
+                     Clic(f.btnReset)
+                     Assert.True(f.Visible)
+                     Assert.NotEqual(0, Numero("SELECT COUNT(*) FROM Folio WHERE Folio<>0 OR Secuencial<>0"))
+                     d.Respuesta = DialogResult.Yes
                      Clic(f.btnReset)
                      Assert.Equal("Base inicializada con éxito", d.Mensajes.Last())
                      Assert.Equal(0, Numero("SELECT COUNT(*) FROM Aforo") + Numero("SELECT COUNT(*) FROM [Log]"))
