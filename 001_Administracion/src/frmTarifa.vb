@@ -100,6 +100,10 @@ Public Class frmTarifa
         Dim pagoID As String = cboTipoPago.Text
         Dim existe As Boolean = False
         _excepcion = ExisteTarifa(CInt(Me.cboCasetaID.SelectedValue), CInt(Me.cboTramoID.SelectedValue), lblFechaInicio.Text, pagoID, existe)
+        If _excepcion IsNot Nothing Then
+            MessageBox.Show(_excepcion.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
 
         If _edicion And Not existe Then
             lblEstatus.Text = "La tarifa para el tipo pago " & pagoID & " no éxiste en la base de datos."
@@ -142,7 +146,7 @@ Public Class frmTarifa
 
             If _edicion And existe Then
                 '---------------------------
-                _consulta = "Delete from tarifa where TipoPagoID='" & pagoID & "' and Enproceso=0"
+                _consulta = "Delete from tarifa where TipoPagoID='" & pagoID & "' and CasetaID=" & CInt(Me.cboCasetaID.SelectedValue) & " and TramoID=" & CInt(Me.cboTramoID.SelectedValue) & " and FechaInicio='" & lblFechaInicio.Text & "' and Enproceso=0"
                 _excepcion = Nothing
                 _excepcion = _datos.ProcesarDatosTarifa(_consulta)
                 If _excepcion IsNot Nothing Then
@@ -151,7 +155,7 @@ Public Class frmTarifa
                 End If
 
                 'Preservar el estatus de la tarifa
-                _consulta = "Update tarifa Set Activo=" & lblActivo.Text & " where TipoPagoID='" & pagoID & "'"
+                _consulta = "Update tarifa Set Activo=" & lblActivo.Text & " where TipoPagoID='" & pagoID & "' and CasetaID=" & CInt(Me.cboCasetaID.SelectedValue) & " and TramoID=" & CInt(Me.cboTramoID.SelectedValue) & " and FechaInicio='" & lblFechaInicio.Text & "'"
                 _excepcion = Nothing
                 _excepcion = _datos.ProcesarDatosTarifa(_consulta)
                 If _excepcion IsNot Nothing Then
@@ -502,10 +506,8 @@ Public Class frmTarifa
         'Valida que todos los importes se hallan capturado
         Dim _mensaje As String = ""
 
-        If chekPersonalizarEE.Checked Then
-            If Not _datos.EsFuenteDatosValido(_dataSetEjes) Then
-                _mensaje = "Tarifa Ejes excedentes no capturada."
-            End If
+        If chekPersonalizarEE.Checked AndAlso Not _datos.EsFuenteDatosValido(_dataSetEjes) Then
+            _mensaje = "Tarifa Ejes excedentes no capturada."
         Else
             If (cboTipoPago.Items.Count <= 0) Then
                 _mensaje = "El tipo de pago está vació."
@@ -1329,15 +1331,14 @@ Public Class frmTarifa
                 If resp = System.Windows.Forms.DialogResult.Yes Then
 
                     Dim excepcion As Exception
-                    excepcion = _datos.Actualizar("Truncate Table Tarifa;")
-                    If excepcion IsNot Nothing Then
-                        MessageBox.Show("Falla al Limpiar la Tabla tarifas. Causa:" & excepcion.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    If String.IsNullOrWhiteSpace(cSql) Then
+                        MessageBox.Show("Falla al leer el archivo de tarifas.", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
 
                     excepcion = Nothing
 
-                    excepcion = _datos.Actualizar(cSql)
+                    excepcion = _datos.Actualizar("SET XACT_ABORT ON; BEGIN TRANSACTION; Truncate Table Tarifa;" & vbCrLf & cSql & vbCrLf & "; COMMIT TRANSACTION;")
                     If excepcion IsNot Nothing Then
                         MessageBox.Show("Falla al insertar tabla tarifas. Causa:" & excepcion.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub

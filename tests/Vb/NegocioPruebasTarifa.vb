@@ -75,7 +75,9 @@ Public Class NegocioPruebasTarifa
                 Assert.Equal("La tarifa para el tipo pago PT941 ya éxiste en la base de datos.", f.lblEstatus.Text)
                 Assert.Equal(_clases.Length, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941'")))
 
-                ' Edición: se elige la tarifa guardada y se cambia T01A con el teclado numérico.
+                ' Edición: se elige la tarifa guardada y se cambia T01A con el teclado numérico; la del mismo
+                ' pago en otra caseta queda como estaba.
+                Escribir("INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo) VALUES (1, 1, 'PT941', 'T01A', 5, '2030-01-01', '2031-01-01', 1)")
                 f.cboTipoPagoID.SelectedItem = "PT941-Inactivo"
                 Assert.Equal("10.00", Decimal.Parse(f.txtT01A.Text).ToString("0.00", Globalization.CultureInfo.InvariantCulture))
                 Clic(f.PictureTeclado)
@@ -88,8 +90,10 @@ Public Class NegocioPruebasTarifa
                 Assert.True(f.PictureTeclado.Enabled)
                 Clic(f.btnGuardar)
                 Assert.Equal("Edición con éxito.", f.lblEstatus.Text)
-                Assert.Equal(_clases.Length, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941' AND Enproceso=0")))
-                Assert.Equal(25D, CDec(Valor("SELECT Importe FROM Tarifa WHERE TipoPagoID='PT941' AND VehiculoID='T01A'")))
+                Assert.Equal(_clases.Length, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='PT941' AND CasetaID=941 AND Enproceso=0")))
+                Assert.Equal(25D, CDec(Valor("SELECT Importe FROM Tarifa WHERE TipoPagoID='PT941' AND CasetaID=941 AND VehiculoID='T01A'")))
+                Dim otra As DataRow = Tabla("SELECT Importe, Activo FROM Tarifa WHERE CasetaID=1").Rows(0)
+                Assert.Equal(5D, CDec(otra("Importe"))) : Assert.True(CBool(otra("Activo")))
             End Using
                  End Sub)
     End Sub
@@ -150,9 +154,15 @@ Public Class NegocioPruebasTarifa
                 "INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo, MEE, Enproceso) VALUES (941, 841, 'PT941', 'T01A', 55.5, '2030-01-01 00:00:00', '2031-01-01 00:00:00', 1, 0, 0);" & vbCrLf &
                 "INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo, MEE, Enproceso) VALUES (941, 841, 'PT941', 'T01M', 20, '2030-01-01 00:00:00', '2031-01-01 00:00:00', 1, 0, 0);")
             Escribir("INSERT INTO Tarifa (CasetaID, TramoID, TipoPagoID, VehiculoID, Importe, FechaInicio, FechaFin, Activo) VALUES (941, 841, 'VIEJA', 'T01A', 1, '2020-01-01', '2021-01-01', 1)")
-            Using f As New frmTarifa(), d As New NegocioDialogos(NegocioDialogos.Ruta(archivo))
+            ' Un archivo cuyo script falla deja las tarifas como estaban.
+            Dim malo As String = Path.Combine(Path.GetTempPath(), "tarifas_mal.sql")
+            File.WriteAllText(malo, "INSERT INTO TablaQueNoExiste VALUES (1);")
+            Using f As New frmTarifa(), d As New NegocioDialogos(NegocioDialogos.Ruta(malo), NegocioDialogos.Ruta(archivo))
                 f.Show()
                 d.Respuesta = DialogResult.Yes
+                Clic(f.btnImportar)
+                Assert.StartsWith("Falla al insertar tabla tarifas.", d.Mensajes.Last())
+                Assert.Equal(1, Convert.ToInt32(Valor("SELECT COUNT(*) FROM Tarifa WHERE TipoPagoID='VIEJA'")))
                 Clic(f.btnImportar)
                 Assert.Equal("Tarifas Actualizados con éxito.", d.Mensajes.Last())
             End Using
