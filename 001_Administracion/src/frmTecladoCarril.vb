@@ -88,8 +88,8 @@ Public Class frmTecladoCarril
             bt_z.Text = bt_z.Text.ToUpper
             _esMayuscula = True
             'Color
-            System.Windows.Forms.Application.DoEvents()
             bt_caps.BackColor = Color.Green
+            System.Windows.Forms.Application.DoEvents()
         End If
     End Sub
     Private Sub Escribir(ByVal cadenaTexto As String)
