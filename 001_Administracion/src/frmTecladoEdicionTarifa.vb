@@ -66,6 +66,7 @@ Public Class frmTecladoEdicionTarifa
                 ' An empty field is left alone and no key is sent.
                 If size > 0 Then
                     _frmTarifa._objetoTextBox.Focus()
+                    _frmTarifa._objetoTextBox.Select(size, 0)
                     ' SendKeys goes to whichever control has focus, so the field is focused first;
                     ' the key removes the character before its caret.
                     SendKeys.Send("{BACKSPACE}")
