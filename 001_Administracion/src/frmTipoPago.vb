@@ -97,8 +97,9 @@ Public Class frmTipoPago
     End Sub
 
     Public Sub LlenarDesdeGrid()
-        ' Expects a current cell, and reads columns by position: 0 code, 1 type, 2 marcacion flag,
-        ' 3 Activo/Baja text, as returned by Select *.
+        ' Does nothing without a current cell, and reads columns by position: 0 code, 1 type,
+        ' 2 marcacion flag, 3 Activo/Baja text, as returned by Select *.
+        If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim iRow As Integer = dgvLista.CurrentCell.RowIndex
         If iRow >= 0 Then
             dgvLista.CurrentCell = dgvLista.Rows(iRow).Cells(0)
