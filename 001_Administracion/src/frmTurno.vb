@@ -121,6 +121,7 @@ Public Class frmTurno
                 mensajeValidaCaja = "HoraFin está vació."
             End If
             If mensajeValidaCaja.Trim.Length > 0 Then
+                MessageBox.Show(mensajeValidaCaja)
                 Return
             End If
             ' TurnoID is at most one digit (MaxLength 1 plus the key filter), so 0 to 9. If
@@ -259,8 +260,8 @@ Public Class frmTurno
         End If
     End Sub
     Private Sub txtTurnoID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTurnoID.KeyPress
-        ' Only numeric characters reach TurnoID.
-        If Not IsNumeric(e.KeyChar) Then
+        ' Only numeric characters and Backspace reach TurnoID.
+        If Not IsNumeric(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         SimularTab(e)

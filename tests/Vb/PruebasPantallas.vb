@@ -55,7 +55,7 @@ Public Class PruebasPantallas
                  f.txtTurnoID.Text = "1"
                  f.txtTurno.Text = "MATUTINO"
                  f.txtHoraInicio.Text = "06:00"
-                 Clic(f.btnGuardarr)
+                 Assert.Equal({"HoraFin está vació."}, Modal(Sub() Clic(f.btnGuardarr)))
                  Assert.Equal(0, Tabla("select * from Turno").Rows.Count)
                  f.txtHoraFin.Text = "14:00"
                  Clic(f.btnGuardarr)
