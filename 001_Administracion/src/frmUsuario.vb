@@ -291,8 +291,10 @@ Public Class frmUsuario
     End Sub
     Private Sub txtUsuarioID_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtUsuarioID.KeyPress
         'CARACTERES 0-9 DEL TECLADO
-        If Not IsNumeric(e.KeyChar) Then e.Handled = True
+        If Not IsNumeric(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back Then e.Handled = True
         SimularTab(e)
+    End Sub
+    Private Sub txtUsuarioID_TextChanged(sender As Object, e As EventArgs) Handles txtUsuarioID.TextChanged
         txtPassword.Text = txtUsuarioID.Text
     End Sub
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
