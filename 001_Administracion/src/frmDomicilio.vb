@@ -248,6 +248,7 @@ Public Class frmDomicilio
         ' of the SELECT in LlenarDatosDomicilio: Calle, Exterior, Interior, Colonia, MunicipioID,
         ' Telefono, Email, Placas, Comprobante, Identificacion, Activo. The last cell visited,
         ' column 10, stays the current cell.
+        If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim rowIndex As Integer = dgvLista.CurrentCell.RowIndex
         If rowIndex < 0 Then
             Exit Sub

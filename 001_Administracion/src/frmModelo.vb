@@ -135,6 +135,7 @@ Public Class frmModelo
 
         ' Cells 0 to 6 are read by position, so they follow the column order of Tickets returned
         ' by select *. Reordering that table changes which control receives which value.
+        If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim fila As Integer = dgvLista.CurrentCell.RowIndex
 
         If fila >= 0 Then

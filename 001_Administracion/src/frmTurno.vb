@@ -65,6 +65,7 @@ Public Class frmTurno
     Public Sub LlenarDesdeGrid()
         ' Columns are read by position, so this depends on the select * column order: TurnoID,
         ' Turno, HoraInicio, HoraFin, Activo. CasetaID is read by name.
+        If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim intFila As Integer = dgvLista.CurrentCell.RowIndex
         If intFila >= 0 Then
             dgvLista.CurrentCell = dgvLista.Rows(intFila).Cells(0)
