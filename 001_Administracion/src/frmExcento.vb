@@ -90,6 +90,7 @@ Public Class frmExcento
 
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         'Deshabilitar Nuevo y Edición
+        If dvLista.Table IsNot Nothing Then dvLista.Table.RejectChanges()
         dvLista.AllowNew = False
         dvLista.AllowEdit = False
         dvLista.AllowDelete = True
