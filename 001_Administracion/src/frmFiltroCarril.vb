@@ -55,8 +55,8 @@ Public Class frmFiltroCarril
         ' No item is preselected, so choosing "SI" or any other entry raises a change. This runs
         ' before _cargado, so it sets no filter.
         cboActivo.SelectedIndex = -1
-        ' Load sets SelectedIndex on every combo, which raises SelectedValueChanged. The handlers
-        ' ignore events until this flag is set, so the dialog does not close itself while filling.
+        ' The handlers ignore events until this flag is set, so filling the combos does not close
+        ' the dialog.
         _cargado = True
     End Sub
     ''' <summary>
