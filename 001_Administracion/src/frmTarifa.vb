@@ -99,7 +99,9 @@ Public Class frmTarifa
 
         Dim pagoID As String = cboTipoPago.Text
         Dim existe As Boolean = False
-        _excepcion = ExisteTarifa(CInt(Me.cboCasetaID.SelectedValue), CInt(Me.cboTramoID.SelectedValue), lblFechaInicio.Text, pagoID, existe)
+        Dim casetaID As Integer = CInt(Me.cboCasetaID.SelectedValue)
+        Dim tramoID As Integer = CInt(Me.cboTramoID.SelectedValue)
+        _excepcion = ExisteTarifa(casetaID, tramoID, lblFechaInicio.Text, pagoID, existe)
         If _excepcion IsNot Nothing Then
             MessageBox.Show(_excepcion.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
@@ -146,7 +148,7 @@ Public Class frmTarifa
 
             If _edicion And existe Then
                 '---------------------------
-                _consulta = "Delete from tarifa where TipoPagoID='" & pagoID & "' and CasetaID=" & CInt(Me.cboCasetaID.SelectedValue) & " and TramoID=" & CInt(Me.cboTramoID.SelectedValue) & " and FechaInicio='" & lblFechaInicio.Text & "' and Enproceso=0"
+                _consulta = "Delete from tarifa where TipoPagoID='" & pagoID & "' and CasetaID=" & casetaID & " and TramoID=" & tramoID & " and FechaInicio='" & lblFechaInicio.Text & "' and Enproceso=0"
                 _excepcion = Nothing
                 _excepcion = _datos.ProcesarDatosTarifa(_consulta)
                 If _excepcion IsNot Nothing Then
@@ -155,7 +157,7 @@ Public Class frmTarifa
                 End If
 
                 'Preservar el estatus de la tarifa
-                _consulta = "Update tarifa Set Activo=" & lblActivo.Text & " where TipoPagoID='" & pagoID & "' and CasetaID=" & CInt(Me.cboCasetaID.SelectedValue) & " and TramoID=" & CInt(Me.cboTramoID.SelectedValue) & " and FechaInicio='" & lblFechaInicio.Text & "'"
+                _consulta = "Update tarifa Set Activo=" & lblActivo.Text & " where TipoPagoID='" & pagoID & "' and CasetaID=" & casetaID & " and TramoID=" & tramoID & " and FechaInicio='" & lblFechaInicio.Text & "'"
                 _excepcion = Nothing
                 _excepcion = _datos.ProcesarDatosTarifa(_consulta)
                 If _excepcion IsNot Nothing Then
