@@ -11,6 +11,8 @@ SMTP_PUERTO=${SMTP_PUERTO:-2525}
 SMTP_WEB_PUERTO=${SMTP_WEB_PUERTO:-5080}
 API_URL=${API_URL:-http://127.0.0.1:5090}
 export SQL_PUERTO SMTP_PUERTO SMTP_WEB_PUERTO API_URL
+# Clave e IV de PELDARA.Seguridad.Encriptacion (la API, la app, el ejemplo y las pruebas usan los mismos)
+export PELDARA_CLAVE_AES=${PELDARA_CLAVE_AES:-REPLACE_WITH_32_CHAR_SECRET_KEY!} PELDARA_IV_AES=${PELDARA_IV_AES:-REPLACE_16CH_IV!}
 PIDS=()
 
 parar() { for p in "${PIDS[@]:-}"; do [ -n "$p" ] && kill "$p" 2>/dev/null || true; done; PIDS=(); }

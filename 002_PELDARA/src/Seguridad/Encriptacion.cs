@@ -7,14 +7,20 @@ namespace PELDARA.Seguridad
 {
     /// <summary>
     /// AES-256-CBC with a fixed key and IV, so equal plaintexts always give equal ciphertexts.
+    /// Both come from the environment (PELDARA_CLAVE_AES, PELDARA_IV_AES), not from the code; a
+    /// missing one makes Encrypt and Decrypt throw.
     /// </summary>
     public class Encriptacion
     {
-        private static readonly string Key =
-            "REPLACE_WITH_32_CHAR_SECRET_KEY!"; // 32 caracteres → 256 bits
+        private static string Key =>
+            Configuracion("PELDARA_CLAVE_AES"); // 32 caracteres → 256 bits
 
-        private static readonly string IV =
-            "REPLACE_16CH_IV!"; // 16 caracteres → 128 bits
+        private static string IV =>
+            Configuracion("PELDARA_IV_AES"); // 16 caracteres → 128 bits
+
+        private static string Configuracion(string variable) =>
+            Environment.GetEnvironmentVariable(variable)
+            ?? throw new InvalidOperationException($"Falta la variable de entorno {variable}.");
         
         public static string Encrypt(string plainText)
         {

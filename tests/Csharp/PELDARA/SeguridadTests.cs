@@ -52,3 +52,31 @@ public class SeguridadTests
         }
     }
 }
+
+/// <summary>Cambia variables de entorno del proceso, así que corre sola, después de las demás.</summary>
+[CollectionDefinition("Entorno", DisableParallelization = true)]
+public class EntornoColeccion { }
+
+[Collection("Entorno")]
+public class EncriptacionEntornoTests
+{
+    [Fact]
+    public void LaClaveSaleDelEntorno()
+    {
+        var clave = Environment.GetEnvironmentVariable("PELDARA_CLAVE_AES");
+        var cifrado = Encriptacion.Encrypt("8f1c2a7e");
+        try
+        {
+            Environment.SetEnvironmentVariable("PELDARA_CLAVE_AES", "otra-clave-de-32-caracteres-ok!!");
+            Assert.NotEqual(cifrado, Encriptacion.Encrypt("8f1c2a7e"));
+
+            Environment.SetEnvironmentVariable("PELDARA_CLAVE_AES", null);
+            Assert.Equal("Falta la variable de entorno PELDARA_CLAVE_AES.",
+                Assert.Throws<InvalidOperationException>(() => Encriptacion.Decrypt(cifrado)).Message);
+        }
+        finally
+        {
+            Environment.SetEnvironmentVariable("PELDARA_CLAVE_AES", clave);
+        }
+    }
+}
