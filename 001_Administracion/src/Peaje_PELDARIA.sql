@@ -303,7 +303,8 @@ CREATE TABLE Municipio (
 )
 GO
 CREATE TABLE Domicilio (
-    UsuarioID varchar(10) NOT NULL PRIMARY KEY,
+    DomicilioID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioID varchar(10) NOT NULL,
     Calle varchar(100) NULL,
     Exterior varchar(20) NULL,
     Interior varchar(20) NULL,

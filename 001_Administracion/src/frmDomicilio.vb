@@ -66,7 +66,7 @@ Public Class frmDomicilio
             ActivarControles(True)
             ' Every column is wrapped in IsNull so no cell comes back as DBNull. LlenarDesdeGrid
             ' copies cell values straight into Text properties and relies on that.
-            _consulta = "Select IsNull(Calle,'') as Calle,Isnull(Exterior,'') as Exterioir,Isnull(Interior,'') as Interior,IsnUll(Colonia,'') as Colonia,IsNull (MunicipioID,'') as MunicipioID,IsNull(Telefono,'') as Telefono,IsNull(Email,'') as Email,IsNull(Placas,'') as Placas,IsNull(Comprobante,'') as Comprobante,IsNull(Identificacion,'') As Identificacion,IsNull(Activo,0) As Activo From Domicilio Where UsuarioID ='" & EscaparTexto(lblUsuarioID.Text) & "'"
+            _consulta = "Select IsNull(Calle,'') as Calle,Isnull(Exterior,'') as Exterioir,Isnull(Interior,'') as Interior,IsnUll(Colonia,'') as Colonia,IsNull (MunicipioID,'') as MunicipioID,IsNull(Telefono,'') as Telefono,IsNull(Email,'') as Email,IsNull(Placas,'') as Placas,IsNull(Comprobante,'') as Comprobante,IsNull(Identificacion,'') As Identificacion,IsNull(Activo,0) As Activo,DomicilioID From Domicilio Where UsuarioID ='" & EscaparTexto(lblUsuarioID.Text) & "'"
             _dataSet = New DataSet
             _dataSet = _datos.ObtenerFuenteDeDatos(_consulta)
             If _datos.EsFuenteDatosValido(_dataSet) = False Then
@@ -198,9 +198,9 @@ Public Class frmDomicilio
 
         Try
             If _edicion = True Then
-                ' This updates every Domicilio row with this UsuarioID. Activo comes from
+                ' This updates only the Domicilio row picked in the grid. Activo comes from
                 ' cboEstatus: "Alta" gives 1, anything else 0.
-                _consulta = "Update Domicilio Set Calle='" & EscaparTexto(calle) & "',Exterior='" & EscaparTexto(exterior) & "',Interior='" & EscaparTexto(interior) & "',Colonia='" & EscaparTexto(colonia) & "',EstadoID='" & EscaparTexto(estadoID) & "',MunicipioID='" & EscaparTexto(municipioID) & "',Telefono='" & EscaparTexto(telefono) & "',Email='" & EscaparTexto(email) & "',Placas='" & EscaparTexto(placa) & "',Comprobante='" & EscaparTexto(comprobanteDomicilio) & "',Identificacion='" & EscaparTexto(comprobanteINE) & "',Activo=" & estatus & " where UsuarioID='" & EscaparTexto(lblUsuarioID.Text) & "'"
+                _consulta = "Update Domicilio Set Calle='" & EscaparTexto(calle) & "',Exterior='" & EscaparTexto(exterior) & "',Interior='" & EscaparTexto(interior) & "',Colonia='" & EscaparTexto(colonia) & "',EstadoID='" & EscaparTexto(estadoID) & "',MunicipioID='" & EscaparTexto(municipioID) & "',Telefono='" & EscaparTexto(telefono) & "',Email='" & EscaparTexto(email) & "',Placas='" & EscaparTexto(placa) & "',Comprobante='" & EscaparTexto(comprobanteDomicilio) & "',Identificacion='" & EscaparTexto(comprobanteINE) & "',Activo=" & estatus & " where DomicilioID=" & _domicilioID
 
             Else
                 ' An insert always stores Activo = 1, whatever cboEstatus shows.
@@ -247,7 +247,7 @@ Public Class frmDomicilio
         ' Cells are read by position, not by name, so the order here must match the column order
         ' of the SELECT in LlenarDatosDomicilio: Calle, Exterior, Interior, Colonia, MunicipioID,
         ' Telefono, Email, Placas, Comprobante, Identificacion, Activo. The last cell visited,
-        ' column 10, stays the current cell.
+        ' column 10, stays the current cell. DomicilioID, after them, says which row Guardar updates.
         If dgvLista.CurrentCell Is Nothing Then Exit Sub
         Dim rowIndex As Integer = dgvLista.CurrentCell.RowIndex
         If rowIndex < 0 Then
@@ -274,6 +274,7 @@ Public Class frmDomicilio
         dgvLista.CurrentCell = dgvLista.Rows(rowIndex).Cells(9)
         txtComprobanteINE.Text = dgvLista.CurrentCell.Value
         dgvLista.CurrentCell = dgvLista.Rows(rowIndex).Cells(10)
+        _domicilioID = dgvLista.Rows(rowIndex).Cells("DomicilioID").Value
 
         ' A non-zero Activo counts as true and selects index 0 ("Alta"); zero, which is also what
         ' a NULL Activo reads back as, selects index 1 ("Baja").
@@ -362,7 +363,7 @@ Public Class frmDomicilio
     Private Sub dgvLista_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLista.CellClick
         LlenarDesdeGrid()
         ' Set after the fields are filled, so Guardar treats the next save as an update of this
-        ' user's address.
+        ' address.
         _edicion = True
     End Sub
 End Class

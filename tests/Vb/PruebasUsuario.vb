@@ -33,4 +33,23 @@ Public Class PruebasUsuario
         Dim r As DataRow = Tabla("select * from Usuario where UsuarioID=77").Rows(0)
         Assert.Equal("ANA|PEREZ|LOPEZ|77|Activo|1", String.Join("|", r("Nombre"), r("ApellidoPaterno"), r("ApellidoMaterno"), r("Password"), r("Activo"), r("CasetaID")))
     End Sub
+
+    <Fact>
+    Public Sub DomicilioEditadoNoPisaLosOtrosDelUsuario()
+        CasetaActiva()
+        Escribir("update Carril set EstadoID=9; delete from Municipio; insert into Municipio (MunicipioID, Municipio, EstadoID) values ('1', 'CENTRO', '9'); delete from Domicilio")
+        EnUI(Sub()
+                 Dim f As New frmDomicilio()
+                 f.lblUsuarioID.Text = "77"
+                 f.Show()
+                 For Each calle As String In {"PRIMERA", "SEGUNDA"}
+                     f.txtCalle.Text = calle : f.txtInterior.Text = "1" : f.txtColonia.Text = "CENTRO" : f.txtPlacas.Text = "ABC123"
+                     Assert.Empty(Modal(Sub() Clic(f.btnGuardar)))
+                 Next
+                 CeldaClic(f.dgvLista, 1)
+                 f.txtCalle.Text = "TERCERA"
+                 Assert.Empty(Modal(Sub() Clic(f.btnGuardar)))
+             End Sub)
+        Assert.Equal("PRIMERA TERCERA", String.Join(" ", Tabla("select Calle from Domicilio where UsuarioID='77' order by Calle").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
 End Class
