@@ -115,25 +115,26 @@ Public Class frmDispositivo
                 .Columns(0).Width = 65
                 .Columns("ID").ReadOnly = True
                 .Columns("Activo").Width = 60
-                .Columns("BarreraPre").Width = 0
-                .Columns("BarreraPosAbre").Width = 0
-                .Columns("BarreraPosCierra").Width = 0
-                .Columns("SemaforoAlto").Width = 0
-                .Columns("SemaforoSigue").Width = 0
-                .Columns("MarquesinaCR").Width = 0
-                .Columns("MarquesinaIAV").Width = 0
-                .Columns("MarquesinaOperacion").Width = 0
-                .Columns("SonidoAlarma").Width = 0
-                .Columns("Retardo").Width = 0
+                ' 5 is the narrowest width a column accepts; 0 throws and skips the rest of the formatting.
+                .Columns("BarreraPre").Width = 5
+                .Columns("BarreraPosAbre").Width = 5
+                .Columns("BarreraPosCierra").Width = 5
+                .Columns("SemaforoAlto").Width = 5
+                .Columns("SemaforoSigue").Width = 5
+                .Columns("MarquesinaCR").Width = 5
+                .Columns("MarquesinaIAV").Width = 5
+                .Columns("MarquesinaOperacion").Width = 5
+                .Columns("SonidoAlarma").Width = 5
+                .Columns("Retardo").Width = 5
 
-                .Columns("IP").Width = 0
-                .Columns("ClaveID").Width = 0
-                .Columns("Password").Width = 0
-                .Columns("ComandoPrefijo").Width = 0
-                .Columns("ComandoAbre").Width = 0
-                .Columns("ComandoCierre").Width = 0
-                .Columns("TCP2").Width = 0
-                .Columns("Catalogo").Width = 0
+                .Columns("IP").Width = 5
+                .Columns("ClaveID").Width = 5
+                .Columns("Password").Width = 5
+                .Columns("ComandoPrefijo").Width = 5
+                .Columns("ComandoAbre").Width = 5
+                .Columns("ComandoCierre").Width = 5
+                .Columns("TCP2").Width = 5
+                .Columns("Catalogo").Width = 5
             End With
             ' The Editar button column is added only when column 0 is not already that column, so
             ' rebinding the grid does not stack extra buttons.

@@ -102,7 +102,8 @@ Public Class frmFolio
                 .DefaultCellStyle.Font = New Font("Microsoft Sans Serif", 12)
 
                 ' Ocultando primer columna
-                .Columns(0).Width = 0
+                ' 5 is the narrowest width a column accepts; 0 throws and skips the rest of the formatting.
+                .Columns(0).Width = 5
 
             End With
         Catch ex As Exception

@@ -67,7 +67,8 @@ Public Class frmModelo
                 .AlternatingRowsDefaultCellStyle.Font = New Font("Microsoft Sans Serif", 10)
                 .DefaultCellStyle.Font = New Font("Microsoft Sans Serif", 10)
 
-                .Columns(0).Width = 0 'ConsecutivoID
+                ' 5 is the narrowest width a column accepts; 0 throws and skips the rest of the formatting.
+                .Columns(0).Width = 5 'ConsecutivoID
                 .Columns("Ticket").Width = 400
                 .Columns("Titulacion").Width = 400
 

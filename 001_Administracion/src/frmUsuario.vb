@@ -100,7 +100,8 @@ Public Class frmUsuario
                 .AlternatingRowsDefaultCellStyle.BackColor = Color.SkyBlue
                 .AlternatingRowsDefaultCellStyle.Font = New Font("Microsoft Sans Serif", 11)
                 .DefaultCellStyle.Font = New Font("Microsoft Sans Serif", 11)
-                .Columns("UsuarioTipoID").Width = 0
+                ' 5 is the narrowest width a column accepts; 0 throws and skips the rest of the formatting.
+                .Columns("UsuarioTipoID").Width = 5
                 .Columns("Nombre").Width = 150
                 .Columns("ApellidoPaterno").Width = 150
                 .Columns("ApellidoMaterno").Width = 150

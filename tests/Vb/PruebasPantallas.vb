@@ -148,6 +148,16 @@ Public Class PruebasPantallas
                          e.BeginInvoke(New Action(Sub() Clic(e.btnGuardar)))
                      End Sub)
                  Assert.Equal({"Alta con éxito."}, mensajes)
+
+                 ' Editar abre el dispositivo con lo cifrado ya descifrado.
+                 Clic(f.Button2)
+                 Dim tcp As String = Nothing
+                 Modal(Sub() CeldaClic(f.dgvLista, 0, f.dgvLista.Columns("btnEditar").Index), 
+                     Sub(d)
+                         tcp = CType(d, frmEdicionDispositivo).txtTCP.Text
+                         d.Close()
+                     End Sub)
+                 Assert.Equal("3306", tcp)
              End Sub)
         Dim r As DataRow = Tabla("select * from Dispositivo").Rows(0)
         Assert.Equal("REPLICADOR|MYSQL|1", String.Join("|", r("Dispositivo"), r("Marca"), r("CasetaID")))

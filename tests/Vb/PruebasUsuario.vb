@@ -29,6 +29,7 @@ Public Class PruebasUsuario
 
                  Clic(f.btnGuardar)
                  Assert.Equal("Proceso con éxito.", f.txtEstatus.Text)
+                 Assert.False(f.dgvLista.Columns("Password").Visible)
              End Sub)
         Dim r As DataRow = Tabla("select * from Usuario where UsuarioID=77").Rows(0)
         Assert.Equal("ANA|PEREZ|LOPEZ|77|Activo|1", String.Join("|", r("Nombre"), r("ApellidoPaterno"), r("ApellidoMaterno"), r("Password"), r("Activo"), r("CasetaID")))
