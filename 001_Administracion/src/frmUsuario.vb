@@ -21,9 +21,9 @@ Public Class frmUsuario
         InitializeComponent()
         Me._dataSetUsuario = dataSetUsuario
     End Sub
-    Public Shared Function Instancia() As frmUsuario
+    Public Shared Function Instancia(ByVal dataSetUsuario As DataSet) As frmUsuario
         If _instancia Is Nothing Then
-            _instancia = New frmUsuario(Nothing)
+            _instancia = New frmUsuario(dataSetUsuario)
         End If
         Return _instancia
     End Function

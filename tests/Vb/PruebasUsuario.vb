@@ -31,6 +31,12 @@ Public Class PruebasUsuario
                  Assert.Equal("Proceso con éxito.", f.txtEstatus.Text)
                  Assert.False(f.dgvLista.Columns("Password").Visible)
              End Sub)
+        ' La instancia compartida abre con el usuario que recibe.
+        EnUI(Sub()
+                 Dim f As frmUsuario = frmUsuario.Instancia(Usuario(1))
+                 f.Show()
+                 Assert.Equal("Total Registros: " & Tabla("select * from Usuario where CasetaID=1").Rows.Count, f.lblFilasEncontradas.Text)
+             End Sub)
         Dim r As DataRow = Tabla("select * from Usuario where UsuarioID=77").Rows(0)
         Assert.Equal("ANA|PEREZ|LOPEZ|77|Activo|1", String.Join("|", r("Nombre"), r("ApellidoPaterno"), r("ApellidoMaterno"), r("Password"), r("Activo"), r("CasetaID")))
     End Sub
