@@ -520,12 +520,8 @@ Public Class frmCarril
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' The image path is relative to the current directory. A missing file makes Load throw before
-    ''' the data connection is created.
-    ''' </summary>
     Private Sub frmCarril_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.PictureTeclado.Image = Drawing.Image.FromFile("../../Resources/teclado.png")
+        Me.PictureTeclado.Image = My.Resources.Resources.teclado
         CargarPlazasDeCobro()
         ' The connection must exist before Inicializar, which runs the first queries.
         _datos = New ConexionDatos(True, 0)

@@ -55,7 +55,7 @@ Public Module Base
 
     ''' <summary>
     ''' EnUI desde el directorio del programa (bin/Debug de App.vbproj), como lo arranca run.sh: frmCarril lee
-    ''' ../../Resources/teclado.png y PlazasDeCobro.xml del directorio actual.
+    ''' PlazasDeCobro.xml del directorio actual.
     ''' </summary>
     Public Sub EnPrograma(accion As Action)
         Dim anterior As String = Environment.CurrentDirectory

@@ -196,5 +196,12 @@ Public Class PruebasPantallas
         Dim t As DataTable = Tabla("select CarrilID, CarrilNacional, Activo from Carril order by 1")
         Assert.Equal("1|12|True 2||False", String.Join(" ", t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
         Assert.Equal(1, Tabla("select * from [Log] where CarrilID=1 and Cuerpo='A'").Rows.Count)
+
+        ' Desde otro directorio (el programa instalado en otra parte) la pantalla abre igual.
+        EnUI(Sub()
+                 Dim f As New frmCarril(Usuario(1))
+                 f.Show()
+                 Assert.Equal(2, f.dgvLista.Rows.Count)
+             End Sub)
     End Sub
 End Class
