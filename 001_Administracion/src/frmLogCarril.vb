@@ -104,7 +104,8 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
-                ' When no valid data comes back, the grid keeps the rows from the previous query.
+                ' With no rows the grid is emptied, so it doesn't keep the previous query's rows.
+                dgvAlarma.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -201,6 +202,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvOperacion.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -262,6 +264,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvTPV.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -298,6 +301,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvPre.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -333,6 +337,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvTele.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -365,6 +370,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvTag.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -397,6 +403,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvNavegacion.DataSource = Nothing
                 Exit Sub
             End If
 
@@ -429,6 +436,7 @@ Public Class frmLogCarril
 
             ' ¿El dataset tiene datos?
             If Not _conexionDatos.EsFuenteDatosValido(data) Then
+                dgvArchivos.DataSource = Nothing
                 Exit Sub
             End If
 

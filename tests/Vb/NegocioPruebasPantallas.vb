@@ -209,6 +209,10 @@ Public Class NegocioPruebasPantallas
                      f.dtpFechaInicioPreclasificado.Value = New Date(2026, 3, 10) : f.dtpFechaFinPreclasificado.Value = New Date(2026, 3, 10)
                      Clic(f.btnConsultarPreclasificado)
                      Assert.Equal("TAG1", f.dgvPre.Rows(0).Cells("Tag").Value)
+                     ' Un rango sin filas vacía la cuadrícula.
+                     f.dtpFechaInicioPreclasificado.Value = New Date(2026, 3, 11) : f.dtpFechaFinPreclasificado.Value = New Date(2026, 3, 11)
+                     Clic(f.btnConsultarPreclasificado)
+                     Assert.Equal(0, f.dgvPre.Rows.Count)
                  End Using
              End Sub)
     End Sub
